@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 通常のウィンドウToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 最小化ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 終了EToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents キーワード１ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents キワード２ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents キーワード３ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 一寸見ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 一寸見ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents 検索ウィンドウ表示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents ImageList3 As System.Windows.Forms.ImageList
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 編集モードにするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BottomToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents TopToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents データ管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents カラー条文ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 通達ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 通達の登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 通達の個別登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 倉庫に入れるToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 倉庫から出すToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WindowsMobile変換ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 配色ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ホワイト系ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ブルー系ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents グリーン系ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents イエロー系ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ピンク系ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ダーク系ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ブラック系ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents カスタマイズToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バージョン情報ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ヘルプToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ユーザー登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 条文調理師の使い方ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バージョン情報ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 更新データのチェックToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RightToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents LeftToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents ContentPanel As System.Windows.Forms.ToolStripContentPanel
+End Class

@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton21 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton22 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton31 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton23 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents 赤ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 青ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 緑ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton2 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents 黄色ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ピンクToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 黄緑ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 水色ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents グレーToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton24 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton25 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton26 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton27 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton28 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripTextBox11 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripTextBox5 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripTextBox6 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripLabel5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripTextBox7 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel6 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripTextBox8 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripLabel7 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel8 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripTextBox9 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripLabel9 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripTextBox10 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+End Class
