@@ -456,6 +456,8 @@ Partial Public Class Form1
 
         ' This replaces the path set above and depends on DataFolderPath ending with a backslash.
         HoureiPath = DataFolderPath & "houritsu\" & HoureiName & ".htm"
+        TabHouPath(TabNo - 1) = HoureiPath
+        BMReader()
 
         MakeData()
         ' A name containing φ sets EditEnable to 1.

@@ -264,11 +264,10 @@ Partial Public Class Form1
 
         ' The output always begins with a carriage return.
         bodygo = vbCr
-        bodys = CType(Clipboard.GetDataObject().GetData(DataFormats.Text), String)
+        bodys = Clipboard.GetText()
         Bodylen = Len(bodys)
 
-        ' GetData returns Nothing when the clipboard holds no text, and VB compares Nothing equal
-        ' to "", so this test catches that case too.
+        ' GetText returns "" when the clipboard holds no text.
         If bodys = "" Then
             MsgBox("クリップボードにテキストデータがありません。", vbOKOnly + vbCritical, "確認")
             Exit Sub

@@ -178,13 +178,13 @@ Partial Public Class Form1
             St(N).Title = Mid(Fetext, 80)
             St(N).No = N
 
-            Kubun = Val(Left(St(N).Kubun, 1))
+            Kubun = Val(Microsoft.VisualBasic.Left(St(N).Kubun, 1))
             ' Val returns 0 for text that is not numeric. For example, "00012" at Jou positions
             ' 36-40 gives Jou = 12.
             Jou = Val(Mid(St(N).Jou, 36, 5))
             JoN = Val(Mid(St(N).Jou, 41, 3))
             KouN = Val(Mid(St(N).Jou, 44, 3))
-            GouN = Val(Left(St(N).Kou, 5))
+            GouN = Val(Microsoft.VisualBasic.Left(St(N).Kou, 5))
 
             If Kubun = 1 Then '本文
 
@@ -445,8 +445,12 @@ Partial Public Class Form1
 
     Private Sub ToolStripButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton19.Click
 
-        Form11.Show()
-        Form11.ToolStripTextBox1.Focus()
+        If HoureiPath = "" Then Exit Sub
+        IO.File.Copy(HoureiPath, DataFolderPath & "houritsu\HTMTemp3.htm", True)
+        IO.File.Copy(HoureiPath, DataFolderPath & "houritsu\HTMTemp.htm", True)
+        Form7.Show()
+        Form7.WebBrowser1.Navigate(DataFolderPath & "houritsu\HTMTemp3.htm")
+        Form7.ToolStripTextBox1.Focus()
 
     End Sub
 

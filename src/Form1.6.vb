@@ -30,7 +30,7 @@ Partial Public Class Form1
 
         CBData = ""
 
-        CBData = CType(Clipboard.GetDataObject().GetData(DataFormats.Text), String)
+        CBData = Clipboard.GetText()
 
         ' In Visual Basic, a String compared to Nothing with = is also true for "". An empty text
         ' clipboard is rejected here as well as non-text data.

@@ -32,7 +32,31 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        条文調理師の使い方ToolStripMenuItem.PerformClick()
+    End Sub
 
+    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
+        TWebBrowser.GoBack()
+    End Sub
+
+    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click
+        TWebBrowser.GoForward()
+    End Sub
+
+    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
+        If HoureiPath = "" Or ToolStripTextBox3.Text = "" Then Exit Sub
+        SearchWord = ToolStripTextBox3.Text
+        HtmSearch()
+        TWebBrowser.Navigate(HoureiPath)
+    End Sub
+
+    Private Sub ToolStripButton23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton23.Click
+        Save.ShowDialog()
+    End Sub
+
+    Private Sub 倉庫に入れるToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 倉庫に入れるToolStripMenuItem.Click, 倉庫から出すToolStripMenuItem.Click
+        Form6.ModeNo = If(sender Is 倉庫に入れるToolStripMenuItem, 1, 2)
+        Form6.ShowDialog()
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -459,7 +483,7 @@ Partial Public Class Form1
         If SearchText = "" Then Return
         If Not (TWebBrowser.Document Is Nothing) Then
             ' HTMLの取得 
-            Dim W_HTMLDoc As mshtml.HTMLDocument = CType(TWebBrowser.Document, mshtml.HTMLDocument)
+            Dim W_HTMLDoc As HtmlDocument = TWebBrowser.Document
             ' DomDocument exposes the MSHTML document behind the managed wrapper. findText and
             ' createRange are only reachable through that interface.
             Dim W_DOMDoc2 As mshtml.IHTMLDocument2 = TryCast(CType(W_HTMLDoc, Object).DomDocument, mshtml.IHTMLDocument2)

@@ -42,9 +42,8 @@ Public Class Form2
         If System.Text.RegularExpressions.Regex.IsMatch(WebBrowser1.Url.ToString, "temp", System.Text.RegularExpressions.RegexOptions.IgnoreCase) = False Then
         Else
             str = ""
-            str = Clipboard.GetDataObject.GetData(DataFormats.Text)
-            ' GetData returns Nothing when the clipboard holds no text. VB's = treats an empty
-            ' string as equal to Nothing, so empty text is refused too.
+            str = Clipboard.GetText()
+            ' GetText returns "" when the clipboard holds no text, which VB's = treats as Nothing.
             If str = Nothing Then
                 MsgBox("クリップボードが空かテキスト以外のデータです。")
                 Exit Sub

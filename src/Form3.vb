@@ -40,7 +40,7 @@ End Sub
         Dim Mojiretsu As String
         ' The text is re-read from the clipboard, so anything edited or converted in the box is
         ' replaced.
-        Mojiretsu = CStr(Chr(13) + Clipboard.GetDataObject.GetData(DataFormats.Text))
+        Mojiretsu = CStr(Chr(13) + Clipboard.GetText())
         RichTextBox1.Text = Mojiretsu
 
     End Sub

@@ -1,0 +1,107 @@
+Imports System.Reflection
+Imports meldarix
+
+''' <summary>Citation look-up from the clipboard (一寸見A / 一寸見B → Form10, Form19) and the law
+''' keyword search in a second window (Shift → Form9).</summary>
+Public Class CitationTests
+
+    ''' <summary>Starts the main window with two coloured laws and 試験法 open in the first tab.</summary>
+    Private Shared Function WithLawOpen() As Form1
+        Dim main = StartMain()
+        WriteLaw("試験法")
+        WriteLaw("別表法")
+        Answer(Pick("試験法"))
+        main.Button5.PerformClick()
+        main.Button1.PerformClick()
+        Return main
+    End Function
+
+    Private Shared Function Shown(f As Form10) As String
+        WaitFor(Function() f.WebBrowser1.Url IsNot Nothing)
+        Return Uri.UnescapeDataString(f.WebBrowser1.Url.ToString())
+    End Function
+
+    <Fact>
+    Public Sub CitationWithoutLawNameShowsTheOpenLaw()
+        UI(Sub()
+               Dim main = WithLawOpen()
+               Clipboard.SetText("第二条第一項")
+               main.一寸見ToolStripMenuItem.PerformClick()
+               Dim f = Forms().Form10
+               Assert.True(f.Visible)
+               Assert.False(f.ToolStripComboBox1.Visible)
+               Assert.EndsWith("試験法.htm#" & Key(2, 1), Shown(f))
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CitationNamingALawListsItAndOpensTheArticle()
+        UI(Sub()
+               Dim main = WithLawOpen()
+               Clipboard.SetText("試験法第二条")
+               main.一寸見ToolStripMenuItem.PerformClick()
+               Dim f = Forms().Form10
+               Assert.True(f.Visible)
+               Assert.Equal({"試験法"}, f.ToolStripComboBox1.Items.Cast(Of String)())
+               f.ToolStripComboBox1.SelectedIndex = 0
+               Assert.EndsWith("試験法.htm#" & Key(2), Shown(f))
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SameLawCitationAndChotoMiBListEveryLaw()
+        UI(Sub()
+               Dim main = WithLawOpen()
+               Clipboard.SetText("同法第一条")
+               main.一寸見ToolStripMenuItem.PerformClick()
+               Dim f As Form10 = Forms().Form19
+               Assert.True(f.Visible)
+               Assert.Equal(2, f.ToolStripComboBox1.Items.Count)
+               f.ToolStripComboBox1.SelectedItem = "別表法"
+               Assert.EndsWith("別表法.htm#" & Key(1), Shown(f))
+               f.Close()
+               Clipboard.SetText("試験法第一条")
+               main.一寸見ToolStripMenuItem1.PerformClick()
+               Assert.True(Forms().Form19.Visible)
+               Assert.Equal(2, Forms().Form19.ToolStripComboBox1.Items.Count)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyClipboardAndNoCitationGiveTheMessages()
+        UI(Sub()
+               Dim main = StartMain()
+               Answer(Press(DialogResult.OK), Press(DialogResult.OK))
+               Clipboard.Clear()
+               main.一寸見ToolStripMenuItem.PerformClick()
+               Clipboard.SetText("届出をする")
+               main.一寸見ToolStripMenuItem.PerformClick()
+               Assert.Equal({"クリップボードが空かテキスト以外のデータです。", "選択した文字列が検索の要件を満たしていません。" & vbCrLf & "選択文字列：届出をする"}, Messages)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ShiftShowsTheLawSearchInASecondWindow()
+        UI(Sub()
+               Dim main = StartMain()
+               WriteLaw("試験法")
+               Answer(Pick("試験法"))
+               main.Button6.PerformClick()
+               main.TextBox1.Text = "届出"
+               ' Holding Shift: the state Mono's X11 driver keeps for the keyboard.
+               Dim kb = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+               Dim state = CType(kb.GetType().GetField("key_state_table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(kb), Byte())
+               state(Keys.ShiftKey) = &H80
+               Try
+                   main.Button2.PerformClick()
+               Finally
+                   state(Keys.ShiftKey) = 0
+               End Try
+               Assert.True(Forms().Form9.Visible)
+               Assert.False(Forms().Form2.Visible)
+               Assert.Equal("試験法 のキーワード検索", Forms().Form9.Text)
+               WaitFor(Function() Forms().Form9.WebBrowser1.Url IsNot Nothing)
+               Assert.EndsWith("XMLTmp.xml", Forms().Form9.WebBrowser1.Url.ToString())
+           End Sub)
+    End Sub
+End Class
