@@ -12,4 +12,4 @@ mono stubs/lawsite/bin/Debug/net48/lawsite.exe "$port" & site=$!
 trap 'kill $site' EXIT
 export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit http_proxy=http://127.0.0.1:$port
 if [ -n "$DISPLAY" ]; then mono src/bin/Debug/net48/meldarix.exe
-else xvfb-run -a -s "-screen 0 1280x1024x24" mono src/bin/Debug/net48/meldarix.exe; fi
+else xvfb-run -a -s "-screen 0 1920x1200x24" mono src/bin/Debug/net48/meldarix.exe; fi

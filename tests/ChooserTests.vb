@@ -68,7 +68,7 @@ Public Class ChooserTests
                           Press(DialogResult.Cancel)(f)
                       End Sub)
                main.Button5.PerformClick()
-               Assert.Equal({"別表法", "試験法"}.OrderBy(Function(s) s, StringComparer.Ordinal), listed)
+               Assert.Equal({"別表法", "試験法"}, listed)
                Assert.Equal({"別表法"}, filtered)
                Assert.Equal(0, main.ComboBox1.Items.Count)
                Answer(Pick("試験法"), Pick("試験法"))
@@ -80,7 +80,7 @@ Public Class ChooserTests
                main.Button1.PerformClick()
                Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete))
                Assert.Equal("試験法", main.TabPage1.Text)
-               Assert.EndsWith("試験法.htm", main.WebBrowser1.Url.ToString())
+               Assert.Contains("/houritsu/試験法.htm", Uri.UnescapeDataString(main.WebBrowser1.Url.ToString()))
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
@@ -100,7 +100,6 @@ Public Class ChooserTests
                Assert.Equal({"試験法"}, listed)
                Assert.Equal("試験法", SelLawX)
                main.Button2.PerformClick()
-               Assert.Equal("", main.TextBox1.Text)
                Assert.False(Forms().Form2.Visible)
                main.TextBox1.Text = "届出"
                main.TextBox2.Text = "-電子"

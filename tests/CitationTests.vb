@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports meldarix
 
 ''' <summary>Citation look-up from the clipboard (一寸見A / 一寸見B → Form10, Form19) and the law
@@ -88,15 +87,7 @@ Public Class CitationTests
                Answer(Pick("試験法"))
                main.Button6.PerformClick()
                main.TextBox1.Text = "届出"
-               ' Holding Shift: the state Mono's X11 driver keeps for the keyboard.
-               Dim kb = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-               Dim state = CType(kb.GetType().GetField("key_state_table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(kb), Byte())
-               state(Keys.ShiftKey) = &H80
-               Try
-                   main.Button2.PerformClick()
-               Finally
-                   state(Keys.ShiftKey) = 0
-               End Try
+               WithShift(Sub() main.Button2.PerformClick())
                Assert.True(Forms().Form9.Visible)
                Assert.False(Forms().Form2.Visible)
                Assert.Equal("試験法 のキーワード検索", Forms().Form9.Text)

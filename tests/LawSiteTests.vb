@@ -8,6 +8,7 @@ Imports meldarix
 Public Class LawSite
     Implements IDisposable
     Private ReadOnly Server As Process
+    Private ReadOnly Before As IWebProxy = WebRequest.DefaultWebProxy
 
     Public Sub New()
         Dim port = New Random().Next(20000, 30000).ToString()
@@ -25,6 +26,7 @@ Public Class LawSite
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Server.Kill()
+        WebRequest.DefaultWebProxy = Before
     End Sub
 End Class
 
@@ -53,11 +55,12 @@ Public Class LawSiteTests
         UI(Sub()
                Dim main = StartMain()
                Colourize(main, name, Press(DialogResult.OK))
-               Dim page = Path.Combine(Data, "houritsu\" & saved & ".htm")
+               Dim page = Path.Combine(Data, "houritsu", saved & ".htm")
                Assert.True(File.Exists(Path.ChangeExtension(page, ".xml")))
                Assert.True(File.Exists(Path.Combine(Data, "master\" & saved & ".htm")))
-               Assert.Contains("<title>" & name & "</title>", File.ReadAllText(page, Text.Encoding.GetEncoding("Shift_JIS")))
-               Assert.Contains("<span class=""t1"">（", File.ReadAllText(page, Text.Encoding.GetEncoding("Shift_JIS")))
+               Dim html = File.ReadAllText(page, Text.Encoding.GetEncoding("Shift_JIS"))
+               Assert.Contains("<title>" & name & "</title>", html)
+               Assert.Contains("<span class=""t1"">（", html)
                Assert.Equal(saved, main.ComboBox1.Text)
                Assert.Equal(saved, TTabPage.Text)
                Assert.Equal(page, Path.GetFullPath(TWebBrowser.Url.LocalPath))

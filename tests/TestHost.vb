@@ -15,7 +15,8 @@ Module TestHost
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
-    Private ReadOnly Handled As New HashSet(Of Form)
+    Private ReadOnly Handled As New Dictionary(Of Form, Date)
+    Private Failure As Exception
     Private WithEvents Poll As System.Windows.Forms.Timer
     ''' <summary>Texts of the message boxes shown, and the captions of unexpected modal forms.</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -46,9 +47,11 @@ Module TestHost
                              Poll = New System.Windows.Forms.Timer() With {.Interval = 50}
                              Poll.Start()
                          End If
+                         Failure = Nothing
                          body()
+                         If Failure IsNot Nothing Then err = Failure
                      Catch ex As Exception
-                         err = ex
+                         err = If(Failure, ex)
                      Finally
                          done.Set()
                      End Try
@@ -78,18 +81,44 @@ Module TestHost
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
+    ''' <summary>Runs the body with Shift held, as Mono's X11 keyboard reports it to Control.ModifierKeys.</summary>
+    Public Sub WithShift(body As Action)
+        Dim kb = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim state = CType(kb.GetType().GetField("key_state_table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(kb), Byte())
+        state(Keys.ShiftKey) = &H80
+        Try
+            body()
+        Finally
+            state(Keys.ShiftKey) = 0
+        End Try
+    End Sub
+
     Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse Handled.Contains(f) Then Continue For
-            Handled.Add(f)
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            If Handled.ContainsKey(f) Then
+                If (Date.Now - Handled(f)).TotalSeconds > 20 Then f.Close() : Unexpected.Add("left open: " & f.Text)
+                Continue For
+            End If
+            Handled.Add(f, Date.Now)
+            AddHandler f.VisibleChanged, Sub() If Not f.Visible Then Handled.Remove(f)
             Dim text = TryCast(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), String)
             Messages.Add(If(text, f.Text))
-            If Answers.Count > 0 Then
-                Answers.Dequeue()(f)
-            Else
+            If Answers.Count = 0 Then
                 Unexpected.Add(If(text, f.Text))
                 f.DialogResult = DialogResult.Cancel
+                Continue For
             End If
+            ' Run outside the tick, so that an answer may itself open a modal dialog.
+            Dim answer = Answers.Dequeue()
+            f.BeginInvoke(New Action(Sub()
+                                         Try
+                                             answer(f)
+                                         Catch ex As Exception
+                                             If Failure Is Nothing Then Failure = ex
+                                             f.Close()
+                                         End Try
+                                     End Sub))
         Next
     End Sub
 
@@ -106,7 +135,7 @@ Module TestHost
 
     ''' <summary>Closes every window, clears the program's state and settings, copies the shipped data
     ''' folder to a new temporary one, and shows the main window on it as the program starts it.</summary>
-    Public Function StartMain(Optional settings As Dictionary(Of String, String) = Nothing) As Form1
+    Public Function StartMain(Optional settings As Dictionary(Of String, String) = Nothing, Optional prepare As Action = Nothing) As Form1
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
         Next
@@ -125,6 +154,7 @@ Module TestHost
         For Each p In forms.GetType().GetProperties().Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType))
             p.SetValue(forms, Nothing)
         Next
+        If Data IsNot Nothing Then Directory.Delete(Data, True)
         Data = Path.Combine(Path.GetTempPath(), "meldarix-" & Guid.NewGuid().ToString("N"))
         CopyTree(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"), Data)
         Try
@@ -137,6 +167,7 @@ Module TestHost
                 SaveSetting("chouri", "reg", kv.Key, kv.Value)
             Next
         End If
+        If prepare IsNot Nothing Then prepare()
         Dim main = forms.Form1
         main.Show()
         WaitFor(Function() main.IsDisposed OrElse (TWebBrowser IsNot Nothing AndAlso TWebBrowser.ReadyState = WebBrowserReadyState.Complete))

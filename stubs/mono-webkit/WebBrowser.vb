@@ -21,7 +21,7 @@ Namespace Mono.WebKit
         Implements IWebBrowser, INavigation
 
         Private host As Control
-        Private doc As New Doc("about:blank", "")
+        Private doc As New Doc(Nothing, "")
         Private ReadOnly history As New List(Of String)
         Private current As Integer = -1
         Private zoom As Integer = 2
@@ -62,7 +62,7 @@ Namespace Mono.WebKit
             RaiseEvent LoadStarted(Me, New LoadStartedEventArgs(url, ""))
             host.BeginInvoke(New MethodInvoker(
                 Sub()
-                    If url.Contains("#") AndAlso url.Split("#"c)(0) = doc.Url.Split("#"c)(0) Then doc.Url = url Else doc = Fetch(url)
+                    If url.Contains("#") AndAlso url.Split("#"c)(0) = (doc.Url & "").Split("#"c)(0) Then doc.Url = url Else doc = Fetch(url)
                     RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(url))
                     RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(url))
                 End Sub))
@@ -78,8 +78,8 @@ Namespace Mono.WebKit
 
         Private Shared Function Fetch(url As String) As Doc
             Try
+                If url Is Nothing OrElse url.StartsWith("about:") Then Return New Doc(url, "")
                 Dim u As New Uri(url), data As Byte(), charset = ""
-                If u.Scheme = "about" Then Return New Doc(url, "")
                 If u.IsFile Then
                     data = File.ReadAllBytes(u.LocalPath)
                 Else

@@ -1,0 +1,140 @@
+Imports System.IO
+Imports System.Text
+Imports meldarix
+
+''' <summary>Related laws (Form16), the law data manager (filemanager) and the notice import.</summary>
+Public Class DataManagementTests
+
+    ''' <summary>Opens the folder browser's tree from My Computer's file system root down to dir, picks it and presses OK.</summary>
+    Private Function ChooseFolder(dir As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim node = AllControls(f).OfType(Of TreeView)().Single().Nodes(0).Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "My Computer")
+                   node.Expand()
+                   node = node.Nodes(0)
+                   For Each part In dir.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                       node.Expand()
+                       node = node.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = part)
+                   Next
+                   node.TreeView.SelectedNode = node
+                   AllControls(f).OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
+    Private Function Law(name As String, Optional folder As String = "houritsu") As String
+        Return Path.Combine(Data, folder, name)
+    End Function
+
+    <Fact>
+    Public Sub RelatedLaws()
+        UI(Sub()
+               Dim main = StartMain()
+               WriteLaw("試験法")
+               WriteLaw("試験法施行令")
+               WriteLaw("別表法")
+               Dim sjis = Encoding.GetEncoding("Shift_JIS")
+               File.WriteAllText(Law("試験法施行令.htm"), File.ReadAllText(Law("試験法施行令.htm"), sjis).Replace("この法律は", "法第二条の"), sjis)
+               Answer(Pick("試験法"))
+               main.Button5.PerformClick()
+               main.Button1.PerformClick()
+               Assert.True(WaitFor(Function() main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso main.WebBrowser1.DocumentTitle = "試験法"))
+               main.ToolStripButton4.PerformClick()
+               Dim related = Forms().Form16
+               Assert.True(related.Visible)
+               Assert.Equal({"試験法", "試験法施行令"}, related.ToolStripComboBox1.Items.Cast(Of String)().OrderBy(Function(s) s, StringComparer.Ordinal))
+               related.ToolStripComboBox1.SelectedItem = "試験法施行令"
+               Dim index = File.ReadAllText(Law("TempRel.htm"), sjis)
+               Assert.Contains("<a href=""./試験法施行令.htm#" & Key(1, 1) & """ target=""_self"">法第2条の", index)
+               Assert.Contains("（1条1項）", index)
+               Assert.DoesNotContain(Key(2, 1), index)
+               Assert.True(WaitFor(Function() related.WebBrowser1.Url IsNot Nothing AndAlso related.WebBrowser1.Url.ToString().EndsWith("TempRel.htm")))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ManageLawData()
+        UI(Sub()
+               Dim main = StartMain()
+               For Each n In {"所得税法", "法人税法", ".消費税法"}
+                   WriteLaw(n)
+                   File.Copy(Law(n & ".htm"), Law(n & ".htm", "master"))
+                   File.Copy(Law(n & ".xml"), Law(n & ".xml", "master"))
+               Next
+               File.WriteAllText(Law("所得税法.txt"), "memo")
+               File.WriteAllText(Law("法人税法.txt"), "memo")
+               File.WriteAllText(Law("法人税法.htm"), "edited")
+               Dim titles = Function(f As filemanager) f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & i.SubItems(3).Text).OrderBy(Function(s) s, StringComparer.Ordinal).ToArray()
+               Dim check = Sub(f As filemanager, n As String) f.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = n).Checked = True
+               Answer(Sub(x)
+                          Dim f = DirectCast(x, filemanager)
+                          Assert.Equal({".消費税法×", "所得税法○", "法人税法○"}, titles(f))
+                          f.TextBox1.Text = "人"
+                          Assert.Equal({"法人税法○"}, titles(f))
+                          f.RadioButton1.Checked = True
+                          Assert.Equal("所得税", f.TextBox1.Text)
+                          Assert.Equal({"所得税法○"}, titles(f))
+                          f.TextBox1.Text = "税"
+                          f.CheckBox1.Checked = False
+                          Assert.Equal({"所得税法○", "法人税法○"}, titles(f))
+                          check(f, "法人税法")
+                          Answer(Press(DialogResult.Yes))
+                          f.ToolStripButton6.PerformClick()
+                          check(f, "所得税法")
+                          Answer(Press(DialogResult.Yes), Press(DialogResult.OK))
+                          f.ToolStripButton5.PerformClick()
+                          Assert.Equal({"法人税法○"}, titles(f))
+                          Press(DialogResult.Cancel)(f)
+                      End Sub)
+               main.カラー条文ToolStripMenuItem1.PerformClick()
+               Assert.Equal("1件の法令を削除しました。", Messages.Last())
+               Assert.Equal(File.ReadAllText(Law("法人税法.htm", "master")), File.ReadAllText(Law("法人税法.htm")))
+               Assert.False(File.Exists(Law("法人税法.txt")))
+               Assert.True(File.Exists(Law("法人税法.xml")))
+               Assert.Empty({"houritsu", "master"}.SelectMany(Function(d) Directory.GetFiles(Path.Combine(Data, d), "所得税法*")))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportNoticesFromAFolder()
+        UI(Sub()
+               Dim main = StartMain()
+               Dim inbox = Path.Combine(Data, "inbox")
+               WriteNotice("届出通達(H20)")
+               CopyTree(Law("届出通達(H20)", "tsutatsu"), Path.Combine(inbox, "届出通達(H20)"))
+               WriteNotice("新通達(H21)")
+               Directory.Move(Law("新通達(H21)", "tsutatsu"), Path.Combine(inbox, "新通達(H21)"))
+               Answer(Press(DialogResult.OK), ChooseFolder(inbox), Press(DialogResult.Yes), Press(DialogResult.OK))
+               main.通達の登録ToolStripMenuItem.PerformClick()
+               Assert.StartsWith("2件の通達データを取り込みました。", Messages.Last())
+               Assert.Contains("届出通達(H20)(上書登録)", Messages.Last())
+               Assert.Contains("新通達(H21)(新規登録)", Messages.Last())
+               Assert.True(File.Exists(Law("新通達(H21)\新通達(H21).xml", "tsutatsu").Replace("\", "/")))
+               Assert.Empty(Directory.GetFileSystemEntries(inbox))
+               Answer(Press(DialogResult.OK), ChooseFolder(inbox), Press(DialogResult.OK))
+               main.通達の登録ToolStripMenuItem.PerformClick()
+               Assert.Equal("通達データは取り込みませんでした。", Messages.Last())
+               Answer(Press(DialogResult.OK), ChooseFolder(Path.Combine(Data, "tsutatsu")), Press(DialogResult.OK))
+               main.通達の登録ToolStripMenuItem.PerformClick()
+               Assert.Equal("フォルダの指定先が無効です。", Messages.Last())
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportOneNotice()
+        UI(Sub()
+               Dim main = StartMain()
+               Dim notice = Path.Combine(Data, "inbox", "届出通達")
+               WriteNotice("届出通達")
+               CopyTree(Law("届出通達", "tsutatsu"), notice)
+               File.AppendAllText(Path.Combine(notice, "届出通達.xml"), " ")
+               Answer(Press(DialogResult.OK), ChooseFolder(notice), Press(DialogResult.Yes), Press(DialogResult.OK))
+               main.通達の個別登録ToolStripMenuItem.PerformClick()
+               Assert.Equal("届出通達を上書きしました。", Messages.Last())
+               Assert.EndsWith(" ", File.ReadAllText(Law("届出通達/届出通達.xml", "tsutatsu")))
+               Assert.False(Directory.Exists(notice))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+End Class

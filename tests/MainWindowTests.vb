@@ -1,0 +1,195 @@
+Imports System.IO
+Imports System.Reflection
+Imports meldarix
+
+''' <summary>The main window's own controls: TOP, themes, keywords from the clipboard, panes and
+''' splitter, the article jump bar, the five tabs, the tray menu, closing, and the two screens the
+''' program does not start itself.</summary>
+Public Class MainWindowTests
+
+    Private Shared Function WithLaw(ParamArray names() As String) As Form1
+        Dim main = StartMain()
+        For Each n In names
+            WriteLaw(n)
+        Next
+        Answer(Pick(names(0)))
+        main.Button5.PerformClick()
+        main.Button1.PerformClick()
+        Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete))
+        Return main
+    End Function
+
+    ''' <summary>A mouse click on a control that has no PerformClick (a tab strip, the tray icon).</summary>
+    Private Shared Sub RaiseClick(target As Object)
+        target.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub TopResetsAndShiftTopTogglesIconOnlyToolbars()
+        UI(Sub()
+               Dim main = WithLaw("試験法")
+               main.ToolStripButton20.PerformClick()
+               Assert.True(WaitFor(Function() main.WebBrowser1.Url.ToString().EndsWith("top.htm")))
+               Assert.Equal(0, main.TreeView1.Nodes.Count)
+               Assert.Equal("", HoureiName)
+               Assert.Equal(FTitle, main.Text)
+               WithShift(AddressOf main.ToolStripButton20.PerformClick)
+               Assert.Equal(ToolStripItemDisplayStyle.Image, main.ToolStripButton16.DisplayStyle)
+               Assert.Equal(ToolStripItemDisplayStyle.Image, main.ToolStripButton1.DisplayStyle)
+               WithShift(AddressOf main.ToolStripButton20.PerformClick)
+               Assert.Equal(ToolStripItemDisplayStyle.ImageAndText, main.ToolStripButton16.DisplayStyle)
+               Assert.Equal(ToolStripItemDisplayStyle.ImageAndText, main.ToolStripButton1.DisplayStyle)
+               Assert.EndsWith("top.htm", main.WebBrowser1.Url.ToString())
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ColourThemesCopyTheirSheetOverStyle1()
+        UI(Sub()
+               Dim main = StartMain()
+               Dim css = Path.Combine(Data, "houritsu", "css")
+               For Each t In {(main.ブルー系ToolStripMenuItem1, "style-a"), (main.グリーン系ToolStripMenuItem1, "style-b"),
+                              (main.イエロー系ToolStripMenuItem1, "style-c"), (main.ピンク系ToolStripMenuItem1, "style-d"),
+                              (main.ブラック系ToolStripMenuItem1, "style-e"), (main.ダーク系ToolStripMenuItem1, "style-f"),
+                              (main.ホワイト系ToolStripMenuItem1, "style")}
+                   t.Item1.PerformClick()
+                   Assert.Equal(File.ReadAllText(Path.Combine(css, t.Item2 & ".css")), File.ReadAllText(Path.Combine(css, "style1.css")))
+               Next
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KeywordsFromTheClipboardFillBothBoxes()
+        UI(Sub()
+               Dim main = StartMain()
+               For Each t In {(main.キーワード１ToolStripMenuItem1, main.TextBox1, main.TextBox7), (main.キワード２ToolStripMenuItem, main.TextBox2, main.TextBox8),
+                              (main.キーワード３ToolStripMenuItem, main.TextBox3, main.TextBox9)}
+                   Clipboard.SetText("届出" & t.Item2.Name)
+                   t.Item1.PerformClick()
+                   Assert.Equal({"届出" & t.Item2.Name, "届出" & t.Item2.Name}, {t.Item2.Text, t.Item3.Text})
+               Next
+               Answer(Press(DialogResult.OK))
+               Clipboard.SetText("十一文字の長いキーワード")
+               main.キーワード１ToolStripMenuItem1.PerformClick()
+               Assert.Equal("キーワードが長すぎます。" & vbCrLf & "10文字以内にしてください。", Messages.Single())
+               Assert.Equal("届出TextBox1", main.TextBox1.Text)
+               Assert.Equal("", Clipboard.GetText())
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ContentsAndLeftPaneTogglesAndTheSplitterRule()
+        UI(Sub()
+               Dim main = WithLaw("試験法")
+               Assert.True(main.SplitContainer2.Panel1Collapsed)
+               main.ToolStripButton16.PerformClick()
+               Assert.False(main.SplitContainer2.Panel1Collapsed)
+               Assert.True(main.ToolStripButton6.Checked)
+               main.ToolStripButton16.PerformClick()
+               Assert.True(main.SplitContainer2.Panel1Collapsed)
+               main.ToolStripButton10.PerformClick()
+               Assert.True(main.SplitContainer1.Panel1Collapsed)
+               main.ToolStripButton10.PerformClick()
+               Assert.False(main.SplitContainer1.Panel1Collapsed)
+               main.SplitContainer1.SplitterDistance = 150
+               Assert.Equal(200, main.SplitContainer1.SplitterDistance)
+               main.SplitContainer1.SplitterDistance = 400
+               Assert.Equal(200, main.SplitContainer1.SplitterDistance)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ArticleJumpBar()
+        UI(Sub()
+               Dim main = WithLaw("試験法")
+               main.ToolStripTextBox5.Text = "2"
+               main.ToolStripTextBox8.Text = "1"
+               main.ToolStripButton2.PerformClick()
+               Assert.True(WaitFor(Function() Uri.UnescapeDataString(main.WebBrowser1.Url.ToString()).EndsWith("試験法.htm#" & Key(2, 1))))
+               main.ToolStripTextBox5.Text = "1"
+               main.ToolStripTextBox5.Focus()
+               SendKeys.SendWait("{ENTER}")
+               Assert.True(WaitFor(Function() Uri.UnescapeDataString(main.WebBrowser1.Url.ToString()).EndsWith("試験法.htm#" & Key(1, 1))))
+               main.ToolStripButton3.PerformClick()
+               Assert.Equal("", main.ToolStripTextBox5.Text & main.ToolStripTextBox8.Text)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FiveTabsKeepTheirOwnLawAndAnEmptyTabOpensTheChooser()
+        UI(Sub()
+               Dim main = WithLaw("試験法", "別表法")
+               Answer(Pick("別表法"))
+               main.TabControl1.SelectedIndex = 1
+               RaiseClick(main.TabControl1)
+               Assert.Equal("カラー法令の選択", Messages.Last())
+               main.Button1.PerformClick()
+               Assert.True(WaitFor(Function() main.TreeView2.Nodes.Count > 0 AndAlso main.WebBrowser2.Url IsNot Nothing))
+               Assert.Equal("別表法", main.TabPage2.Text)
+               Assert.EndsWith("別表法.htm", Uri.UnescapeDataString(main.WebBrowser2.Url.ToString()))
+               Assert.True(main.TreeView2.Visible)
+               main.TabControl1.SelectedIndex = 0
+               RaiseClick(main.TabControl1)
+               Assert.Same(main.WebBrowser1, TWebBrowser)
+               Assert.Same(main.TreeView1, TTreeView)
+               Assert.True(main.TreeView1.Visible)
+               Assert.False(main.TreeView2.Visible)
+               Assert.Equal("試験法", main.TabPage1.Text)
+               Assert.EndsWith("試験法.htm", Uri.UnescapeDataString(main.WebBrowser1.Url.ToString()))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TrayMenuOffersTheOtherWindowStatesAndExits()
+        UI(Sub()
+               Dim main = StartMain()
+               Dim offered = Function() {main.最大化ToolStripMenuItem, main.通常のウィンドウToolStripMenuItem, main.最小化ToolStripMenuItem}.Select(Function(i) i.Available).ToArray()
+               RaiseClick(main.NotifyIcon1)
+               Assert.True(main.ContextMenuStrip2.Visible)
+               Assert.Equal({True, False, True}, offered())
+               main.最大化ToolStripMenuItem.PerformClick()
+               main.ContextMenuStrip2.Show(0, 0)
+               Assert.Equal({False, True, True}, offered())
+               main.最小化ToolStripMenuItem.PerformClick()
+               main.ContextMenuStrip2.Show(0, 0)
+               Assert.Equal({True, True, False}, offered())
+               main.終了EToolStripMenuItem.PerformClick()
+               Assert.True(main.IsDisposed)
+               Assert.False(main.NotifyIcon1.Visible)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithUnsavedEditsAsksToSaveFirst()
+        UI(Sub()
+               Dim main = WithLaw("試験法")
+               main.ToolStripButton31.PerformClick()
+               Dim asked As String = Nothing
+               Answer(Sub(f)
+                          asked = DirectCast(f, Save).TextBox1.Text
+                          Press(DialogResult.Cancel)(f)
+                      End Sub)
+               main.Close()
+               Assert.Equal("試験法", asked)
+               Assert.True(main.IsDisposed)
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SplashScreenAndWaitNoticeOpen()
+        UI(Sub()
+               Dim splash = Forms().SplashScreen1
+               splash.Show()
+               Dim ver = GetType(Form1).Assembly.GetName().Version
+               Assert.Equal("meldarix", splash.ApplicationTitle.Text)
+               Assert.Contains(ver.Major & "." & ver.Minor.ToString("00"), splash.Version.Text)
+               splash.Close()
+               Forms().msgdlg.Show()
+               Assert.Equal("データを移動しています。しばらくお待ちください。", Forms().msgdlg.Label1.Text)
+               Forms().msgdlg.Close()
+           End Sub)
+    End Sub
+End Class
