@@ -122,7 +122,7 @@ Partial Public Class Form1
                     ' running.
                     If date2 < CDate(MSetting) Then
                         MsgBox("コンピューターの日付が不正です。")
-                        Me.Close()
+                        BeginInvoke(New MethodInvoker(AddressOf Close))
                         Exit Sub
                     Else
                         RegRec = 1

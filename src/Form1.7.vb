@@ -526,10 +526,10 @@ Partial Public Class Form1
 
     Private Sub BMReader()
         Dim Flocation As String = DataFolderPath + "houritsu\" + HoureiName + ".txt"
-        ' With no bookmark file, BMID is set to 0, while BMCounter and the arrays keep whatever
-        ' they held.
+        ' With no bookmark file the law has no bookmarks.
         If Not System.IO.File.Exists(Flocation) Then
             BMID = 0
+            BMCounter = 0
         Else
             Dim temp As String
             Dim tempx As String()

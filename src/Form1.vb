@@ -143,7 +143,6 @@ Partial Public Class Form1
     Dim ValNewVersion As Double '最新のバージョンから計算した数
 
     Public BMName As String
-    Public BMID As Integer
     Dim BMPath As String
     ''' <summary>
     ''' This stays Nothing until assigned. Path.Combine and similar calls throw

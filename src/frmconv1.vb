@@ -4,10 +4,12 @@
 ''' </summary>
 Public Class frmconv1
 
-    Private Sub frmconv1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmconv1_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Not Visible Then Exit Sub
         TextBox1.Text = ToConvertPath
         If SaveFormat <> "" Then ComboBox1.Text = SaveFormat
         If CutSize > 0 Then NumericUpDown1.Value = CutSize
+        RadioButton1.Checked = JWMFolderType = 0
         RadioButton2.Checked = JWMFolderType <> 0
         CheckBox1.Checked = Fusoku = 1
         If Not Color1.IsEmpty Then Button4.BackColor = Color1

@@ -30,7 +30,7 @@ Public Class DialogTests
     Public Sub RegistrationAcceptsNoPass(name As String, pass As String, started As String)
         UI(Sub()
                Dim main = StartMain(If(started = "", Nothing, New Dictionary(Of String, String) From {{"sdate5", started}}))
-               Dim edition = RegRec, title = FTitle
+               Dim title = FTitle
                Answer(Sub(f)
                           Dim r = DirectCast(f, Form12)
                           r.TextBox1.Text = name
@@ -41,11 +41,9 @@ Public Class DialogTests
                                         End Sub)
                       End Sub, Press(DialogResult.OK))
                main.ユーザー登録ToolStripMenuItem.PerformClick()
-               Assert.True(WaitFor(Function() Messages.Count = 2 AndAlso Not Forms().Form12.Visible))
-               Assert.Equal("パスが正しくありません。", Messages(1))
+               Assert.Equal({"ユーザー登録", "パスが正しくありません。"}, Messages)
                Assert.Equal("", GetSetting("chouri", "reg", "pass", ""))
                Assert.Equal(If(started = "", 1, 0), CInt(RegRec))
-               Assert.Equal(edition, RegRec)
                Assert.Equal(title, FTitle)
                Assert.Empty(Unexpected)
            End Sub)

@@ -89,7 +89,13 @@ Namespace Mono.WebKit
                     End Using
                 End If
                 If charset = "" Then charset = Regex.Match(Encoding.ASCII.GetString(data, 0, Math.Min(data.Length, 1024)), "(?:charset|encoding)\s*=\s*[""']?([\w-]+)", RegexOptions.IgnoreCase).Groups(1).Value
-                Dim text = New StreamReader(New MemoryStream(data), If(charset = "", Encoding.UTF8, Encoding.GetEncoding(charset)), True).ReadToEnd()
+                ' Without a charset IE on a Japanese system reads what is not UTF-8 as Shift_JIS.
+                Dim text As String
+                Try
+                    text = New StreamReader(New MemoryStream(data), If(charset = "", New UTF8Encoding(False, True), Encoding.GetEncoding(charset)), True).ReadToEnd()
+                Catch ex As DecoderFallbackException
+                    text = Encoding.GetEncoding("shift_jis").GetString(data)
+                End Try
                 Dim sheet = Regex.Match(text, "<\?xml-stylesheet[^>]*href\s*=\s*[""']([^""']+)", RegexOptions.IgnoreCase)
                 If sheet.Success Then
                     Dim xsl As New XslCompiledTransform(), html As New StringWriter()
@@ -115,8 +121,11 @@ Namespace Mono.WebKit
             Reload(ReloadOption.None)
         End Sub
 
+        ' Mono's Control also calls Refresh when it is shown or enabled (as a modal dialog closes), where
+        ' IE loads nothing: only the program's own Refresh reloads.
         Public Sub Reload(opt As ReloadOption) Implements INavigation.Reload
-            doc = Fetch(doc.Url)
+            Dim caller = New StackTrace().GetFrames().Select(Function(f) f.GetMethod()).SkipWhile(Function(m) m.Name <> "Refresh").SkipWhile(Function(m) m.Name = "Refresh").FirstOrDefault()
+            If caller Is Nothing OrElse caller.DeclaringType IsNot GetType(Control) Then doc = Fetch(doc.Url)
             Ready()
         End Sub
 
