@@ -186,7 +186,7 @@ Partial Public Class Form1
         MsgBox("取り込む通達が格納されているフォルダを指定してください。", MsgBoxStyle.OkOnly, "条文調理師")
         FolderBrowserDialog1.ShowDialog()
         ' Choosing exactly this path is refused, so the store is not imported into itself.
-        If FolderBrowserDialog1.SelectedPath = DataFolderPath + "\tsutatsu" Then
+        If FolderBrowserDialog1.SelectedPath = IO.Path.GetFullPath(DataFolderPath + "tsutatsu") Then
             MsgBox("フォルダの指定先が無効です。", MsgBoxStyle.Critical)
         Else
             GetTsuAll()

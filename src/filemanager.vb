@@ -517,23 +517,23 @@ Public Class filemanager
                 If System.IO.File.Exists(SelectedFile) Then
                     ' Files go to the recycle bin rather than being erased, and errors are
                     ' reported through the shell's own dialog.
-                    My.Computer.FileSystem.DeleteFile(SelectedFile, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                    FileIO.FileSystem.DeleteFile(SelectedFile, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 End If
 
                 If System.IO.File.Exists(SelectedFile4) Then
-                    My.Computer.FileSystem.DeleteFile(SelectedFile4, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                    FileIO.FileSystem.DeleteFile(SelectedFile4, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 End If
 
                 If System.IO.File.Exists(SelectedFile2) Then
-                    My.Computer.FileSystem.DeleteFile(SelectedFile2, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                    FileIO.FileSystem.DeleteFile(SelectedFile2, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 End If
 
                 If System.IO.File.Exists(SelectedFile3) Then
-                    My.Computer.FileSystem.DeleteFile(SelectedFile3, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                    FileIO.FileSystem.DeleteFile(SelectedFile3, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 End If
 
                 If System.IO.File.Exists(SelectedFile_Memo) Then
-                    My.Computer.FileSystem.DeleteFile(SelectedFile_Memo, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                    FileIO.FileSystem.DeleteFile(SelectedFile_Memo, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 End If
 
             Next
@@ -596,7 +596,7 @@ Public Class filemanager
                 ' The memo is recycled even when no master exists and the .htm file was not
                 ' restored.
                 If System.IO.File.Exists(SelectedFile_memo) Then
-                    My.Computer.FileSystem.DeleteFile(SelectedFile_memo, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                    FileIO.FileSystem.DeleteFile(SelectedFile_memo, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 End If
 
             Next

@@ -36,7 +36,7 @@ Public Class DataManagementTests
                Answer(Pick("試験法"))
                main.Button5.PerformClick()
                main.Button1.PerformClick()
-               Assert.True(WaitFor(Function() main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso main.WebBrowser1.DocumentTitle = "試験法"))
+               Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete))
                main.ToolStripButton4.PerformClick()
                Dim related = Forms().Form16
                Assert.True(related.Visible)

@@ -22,9 +22,17 @@ Public Class EngineTests
     End Function
 
     <Fact>
-    Public Sub StartPageAndInPageSearchForwardBackwardAndNone()
+    Public Sub StartUpPageIsShown()
         UI(Sub()
-               Assert.Equal("条文調理師", StartMain().WebBrowser1.DocumentTitle)
+               Dim main = StartMain()
+               Assert.Equal("条文調理師", main.WebBrowser1.DocumentTitle)
+               Assert.EndsWith("houritsu/top.htm", main.WebBrowser1.Url.ToString())
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InPageSearchGoesForwardAndBackwardAndSaysWhenThereIsNone()
+        UI(Sub()
                Dim main = WithSelection("届出")
                main.ToolStripButton30.PerformClick()
                main.ToolStripButton24.PerformClick()
@@ -59,39 +67,49 @@ Public Class EngineTests
     End Sub
 
     <Fact>
-    Public Sub SelectionSourceContextMenuAndPrint()
+    Public Sub SourceCopyItemsAndTheContextMenuCopyTheSelection()
         UI(Sub()
                Dim main = WithSelection("書面（電子")
                main.選択部分のソース取得書式無ToolStripMenuItem.PerformClick()
                Assert.Equal("書面<span class=""t1"">（電子", Clipboard.GetText())
                main.選択部分のソースの取得ToolStripMenuItem.PerformClick()
                Assert.Matches("^<html><head><LINK .*<body>書面<span class=""t1"">（電子</body></html>$", Clipboard.GetText())
-               Clipboard.SetText("-")
                main.ContextMenuStrip1.Show(main.WebBrowser1, 0, 0)
                main.ContextMenuStrip1.Close()
                Assert.Equal("書面（電子", Clipboard.GetText())
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintSelectionWritesPrintHtmlAndOpensThePreview()
+        UI(Sub()
+               Dim main = WithSelection("書面")
                Dim preview As Form = Nothing
                Answer(Sub(f)
                           preview = f
                           f.Close()
                       End Sub)
                main.選択範囲の印刷ToolStripMenuItem.PerformClick()
-               Assert.Contains("<h2>甲法</h2>書面<span class=""t1"">（電子</body>", File.ReadAllText(Path.Combine(Data, "print.html")))
+               Assert.Contains("<h2>甲法</h2>書面</body>", File.ReadAllText(Path.Combine(Data, "print.html")))
                Assert.IsType(Of PrintPreviewDialog)(preview)
            End Sub)
     End Sub
 
     <Fact>
-    Public Sub BracketStylesSwapTheSheetAndZoomStaysWithinItsLevels()
+    Public Sub BracketStylesSwapThePagesStyleSheet()
         UI(Sub()
                Dim main = WithSelection("")
-               Dim sheet = Function(item As Action)
-                               item()
-                               Return RegularExpressions.Regex.Match(main.WebBrowser1.DocumentText, "href=""(css/[^""]+)""").Groups(1).Value
-                           End Function
-               Assert.Equal("css/style-x1.css", sheet(AddressOf main.括弧内カッコの非表示ToolStripMenuItem.PerformClick))
-               Assert.Equal("css/style-x2.css", sheet(AddressOf main.括弧内非表示ToolStripMenuItem.PerformClick))
-               Assert.Equal("css/style1.css", sheet(AddressOf main.全て表示ToolStripMenuItem.PerformClick))
+               For Each t In {(main.括弧内カッコの非表示ToolStripMenuItem, "css/style-x1.css"), (main.括弧内非表示ToolStripMenuItem, "css/style-x2.css"), (main.全て表示ToolStripMenuItem, "css/style1.css")}
+                   t.Item1.PerformClick()
+                   Assert.Equal(t.Item2, RegularExpressions.Regex.Match(main.WebBrowser1.DocumentText, "href=""(css/[^""]+)""").Groups(1).Value)
+               Next
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoomStepsDownAndUpWithinItsLevels()
+        UI(Sub()
+               Dim main = WithSelection("")
                Dim level = Function(button As ToolStripButton, times As Integer)
                                Dim result As Object = Nothing
                                For i = 1 To times

@@ -80,9 +80,9 @@ Namespace Mono.WebKit
                 ElseIf v(0) = "&"c AndAlso v.Length > 1 Then
                     add(WebUtility.HtmlDecode(v), m.Index, v.Length)
                 ElseIf Not m.Groups(1).Success AndAlso Not v.StartsWith("<!--") Then
-                    For k = 0 To v.Length - 1
-                        add(v(k), m.Index + k, 1)
-                    Next
+                    sb.Append(v)
+                    pos.AddRange(Enumerable.Range(m.Index, v.Length))
+                    len.AddRange(Enumerable.Repeat(1, v.Length))
                 End If
                 m = m.NextMatch()
             Loop

@@ -25,6 +25,7 @@ Namespace Mono.WebKit
         Private ReadOnly history As New List(Of String)
         Private current As Integer = -1
         Private zoom As Integer = 2
+        Private loading As Integer
 
         Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean Implements IWebBrowser.Load
             host = Control.FromHandle(handle)
@@ -37,9 +38,10 @@ Namespace Mono.WebKit
             Dim read As Object = CType(sender, System.Windows.Forms.WebBrowser).Document
         End Sub
 
-        ' When a call loads nothing, WinForms' document-ready flag must be set back or Document stays Nothing.
+        ' When a call loads nothing, WinForms' document-ready flag must be set back or Document stays Nothing
+        ' (unless a load is on its way, whose end sets it).
         Private Sub Ready()
-            GetType(WebBrowserBase).GetField("documentReady", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(host, True)
+            If loading = 0 Then GetType(WebBrowserBase).GetField("documentReady", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(host, True)
         End Sub
 
         Public Sub Go(url As String) Implements INavigation.Go
@@ -60,8 +62,10 @@ Namespace Mono.WebKit
             current = index
             Dim url = history(index)
             RaiseEvent LoadStarted(Me, New LoadStartedEventArgs(url, ""))
+            loading += 1
             host.BeginInvoke(New MethodInvoker(
                 Sub()
+                    loading -= 1
                     If url.Contains("#") AndAlso url.Split("#"c)(0) = (doc.Url & "").Split("#"c)(0) Then doc.Url = url Else doc = Fetch(url)
                     RaiseEvent LoadCommited(Me, New LoadCommitedEventArgs(url))
                     RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(url))
