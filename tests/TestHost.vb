@@ -38,6 +38,9 @@ Module TestHost
             UiThread.IsBackground = True
             UiThread.SetApartmentState(ApartmentState.STA)
             UiThread.Start()
+            ' Forms left undisposed would be finalized when the runner unloads the tests' domain, and
+            ' Mono's finalizers of tool strip controls fail there.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() UI(AddressOf CloseAll)
         End If
         Dim err As Exception = Nothing
         Dim done As New ManualResetEventSlim()
@@ -136,9 +139,7 @@ Module TestHost
     ''' <summary>Closes every window, clears the program's state and settings, copies the shipped data
     ''' folder to a new temporary one, and shows the main window on it as the program starts it.</summary>
     Public Function StartMain(Optional settings As Dictionary(Of String, String) = Nothing, Optional prepare As Action = Nothing) As Form1
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Dispose()
-        Next
+        CloseAll()
         Answers.Clear() : Handled.Clear() : Messages.Clear() : Unexpected.Clear()
         For Each fld In GetType(Form1).Assembly.GetType("meldarix.Module1").GetFields(BindingFlags.Public Or BindingFlags.Static)
             Dim v = fld.GetValue(Nothing)
@@ -151,9 +152,6 @@ Module TestHost
             End If
         Next
         Dim forms = meldarix.My.MyProject.Forms
-        For Each p In forms.GetType().GetProperties().Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType))
-            p.SetValue(forms, Nothing)
-        Next
         If Data IsNot Nothing Then Directory.Delete(Data, True)
         Data = Path.Combine(Path.GetTempPath(), "meldarix-" & Guid.NewGuid().ToString("N"))
         CopyTree(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"), Data)
@@ -173,6 +171,16 @@ Module TestHost
         WaitFor(Function() main.IsDisposed OrElse (TWebBrowser IsNot Nothing AndAlso TWebBrowser.ReadyState = WebBrowserReadyState.Complete))
         Return main
     End Function
+
+    Private Sub CloseAll()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Dim forms = meldarix.My.MyProject.Forms
+        For Each p In forms.GetType().GetProperties().Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType))
+            p.SetValue(forms, Nothing)
+        Next
+    End Sub
 
     Public Sub CopyTree(from As String, dest As String)
         Directory.CreateDirectory(dest)
