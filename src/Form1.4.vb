@@ -316,6 +316,7 @@ Partial Public Class Form1
             If N > 10 Then
                 MsgBox("データファイル数が10を超えていますので" & vbCrLf & "カラー・データ化できません。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "フリー版の使用制限について")
                 Cursor = Cursors.Default
+                ToolStripButton18.Enabled = True
                 Exit Sub
             Else
                 MsgBox("現在のデータファイル数は" & N & " です。" & vbCrLf & "フリー版はデータファイル数が10になるまでカラー・データ化できます。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "フリー版の使用制限について")
@@ -327,7 +328,7 @@ Partial Public Class Form1
         'データファイルの作成
         Dim YN As Byte
         YN = MsgBox("データ量の多い法令は数分時間がかかります。", MsgBoxStyle.OkCancel, "条文調理師")
-        If YN = MsgBoxResult.Cancel Then Cursor = Cursors.Default : Exit Sub
+        If YN = MsgBoxResult.Cancel Then Cursor = Cursors.Default : ToolStripButton18.Enabled = True : Exit Sub
 
         TTreeView.Nodes.Clear()
 
@@ -400,7 +401,7 @@ Partial Public Class Form1
             Clipboard.SetText(TmpName)
             ToolStripProgressBar2.Value = 10
         Else
-            TmpName = WebBrowser1.Url.ToString
+            TmpName = TWebBrowser.Url.ToString
         End If
 
         TWebBrowser.Navigate(TmpName)

@@ -107,6 +107,7 @@ Public Class LawSiteTests
                Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
                Assert.Equal({"データファイル数が10を超えていますので" & vbCrLf & "カラー・データ化できません。"}, Messages)
                Assert.False(File.Exists(Path.Combine(Data, "houritsu\地域文書館設置法(平成12年11月20日).htm")))
+               Assert.True(main.ToolStripButton18.Enabled)
            End Sub)
     End Sub
 
