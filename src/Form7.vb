@@ -223,7 +223,7 @@ Public Class Form7
     End Sub
 
 
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         ' Tag is the St index set in NodeAdd (0 for the root), so the anchor rebuilt here has the
         ' same field widths as the line it came from.
         Dim J As Integer = TreeView1.SelectedNode.Tag
@@ -240,7 +240,7 @@ Public Class Form7
 
 
 
-    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         Me.Text = WebBrowser1.DocumentTitle
     End Sub
 
@@ -258,10 +258,10 @@ Public Class Form7
             Exit Sub
         End If
 
-        ' A splitter distance of 0 marks a closed tree pane; the designer starts at 338, so the
-        ' first click closes it.
+        ' A splitter distance of 0, which the container raises to its Panel1MinSize, marks a closed
+        ' tree pane; the designer starts at 338, so the first click closes it.
         n = SplitContainer1.SplitterDistance
-        If n = 0 Then
+        If n <= SplitContainer1.Panel1MinSize Then
             ' M2 is set to 1 on Load and cleared after the first build, so temp.txt and the tree
             ' are made once unless M2 is set back to 1.
             If M2 = 1 Then

@@ -9,9 +9,7 @@ Public Class BookmarkTests
     <Fact>
     Public Sub BookmarkIsRecordedListedAndKept()
         UI(Sub()
-               Dim main = StartMain()
-               WriteLaw("甲法")
-               ToolbarTests.OpenLaw(main, "甲法")
+               Dim main = WithLaw("甲法")
                main.ToolStripTextBox11.Text = "書面"
                main.ToolStripButton30.PerformClick()
                Dim selection As String = Nothing
@@ -31,7 +29,7 @@ Public Class BookmarkTests
                ' Opened again (saving the mark) with nothing left in memory, as after a restart.
                BMCounter = 0
                Answer(Sub(f) DirectCast(f, Save).Button1.PerformClick())
-               ToolbarTests.OpenLaw(main, "甲法")
+               OpenLaw(main, "甲法")
                main.ToolStripButton29.PerformClick()
                Dim list = Forms().bm.ListView1
                Assert.Equal({"書面の条"}, list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
@@ -49,7 +47,7 @@ Public Class BookmarkTests
                Answer(Press(DialogResult.OK))
                main.ToolStripButton29.PerformClick()
                Assert.Equal({"法令が指定されていません"}, Messages)
-               ToolbarTests.OpenLaw(main, "甲法")
+               OpenLaw(main, "甲法")
                Answer(Press(DialogResult.OK))
                main.ToolStripButton29.PerformClick()
                Assert.Equal("ブックマークリストがありません", Messages.Last())

@@ -38,6 +38,24 @@ Public Module Samples
             "<Jou><Honbun><pp1>第二条　届出は、書面でする。</pp1>" & vbCrLf & "</Honbun></Jou></Joubun>", SJis)
     End Sub
 
+    ''' <summary>Starts the main window with these coloured laws and opens the first in tab 1, as a user
+    ''' does, with 法令の選択 and 法令の表示.</summary>
+    Public Function WithLaw(ParamArray names() As String) As Form1
+        Dim main = StartMain()
+        For Each n In names
+            WriteLaw(n)
+        Next
+        OpenLaw(main, names(0))
+        Return main
+    End Function
+
+    Public Sub OpenLaw(main As Form1, name As String)
+        Answer(Pick(name))
+        main.Button5.PerformClick()
+        main.Button1.PerformClick()
+        Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso Not main.BackgroundWorker3.IsBusy AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso main.WebBrowser1.Url.ToString().Contains(name & ".htm")))
+    End Sub
+
     Public Function ListItems(f As Form) As String()
         Return AllControls(f).OfType(Of ListBox)().Single().Items.Cast(Of String)().OrderBy(Function(s) s, StringComparer.Ordinal).ToArray()
     End Function

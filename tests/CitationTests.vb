@@ -4,16 +4,6 @@ Imports meldarix
 ''' keyword search in a second window (Shift → Form9).</summary>
 Public Class CitationTests
 
-    ''' <summary>Starts the main window with two coloured laws and 試験法 open in the first tab.</summary>
-    Private Shared Function WithLawOpen() As Form1
-        Dim main = StartMain()
-        WriteLaw("試験法")
-        WriteLaw("別表法")
-        Answer(Pick("試験法"))
-        main.Button5.PerformClick()
-        main.Button1.PerformClick()
-        Return main
-    End Function
 
     Private Shared Function Shown(f As Form10) As String
         WaitFor(Function() f.WebBrowser1.Url IsNot Nothing)
@@ -23,7 +13,7 @@ Public Class CitationTests
     <Fact>
     Public Sub CitationWithoutLawNameShowsTheOpenLaw()
         UI(Sub()
-               Dim main = WithLawOpen()
+               Dim main = WithLaw("試験法", "別表法")
                Clipboard.SetText("第二条第一項")
                main.一寸見ToolStripMenuItem.PerformClick()
                Dim f = Forms().Form10
@@ -36,7 +26,7 @@ Public Class CitationTests
     <Fact>
     Public Sub CitationNamingALawListsItAndOpensTheArticle()
         UI(Sub()
-               Dim main = WithLawOpen()
+               Dim main = WithLaw("試験法", "別表法")
                Clipboard.SetText("試験法第二条")
                main.一寸見ToolStripMenuItem.PerformClick()
                Dim f = Forms().Form10
@@ -50,7 +40,7 @@ Public Class CitationTests
     <Fact>
     Public Sub SameLawCitationAndChotoMiBListEveryLaw()
         UI(Sub()
-               Dim main = WithLawOpen()
+               Dim main = WithLaw("試験法", "別表法")
                Clipboard.SetText("同法第一条")
                main.一寸見ToolStripMenuItem.PerformClick()
                Dim f As Form10 = Forms().Form19

@@ -9,9 +9,7 @@ Public Class EngineTests
 
     ''' <summary>Opens 甲法 and selects the first hit of the word with the in-page search.</summary>
     Private Shared Function WithSelection(word As String) As Form1
-        Dim main = StartMain()
-        WriteLaw("甲法")
-        ToolbarTests.OpenLaw(main, "甲法")
+        Dim main = WithLaw("甲法")
         main.ToolStripTextBox11.Text = word
         main.ToolStripButton30.PerformClick()
         Return main

@@ -8,22 +8,8 @@ Imports meldarix
 Public Class MainWindowTests
 
     ''' <summary>Starts the main window with these coloured laws and the first one open in tab 1.</summary>
-    Private Shared Function WithLaw(ParamArray names() As String) As Form1
-        Dim main = StartMain()
-        For Each n In names
-            WriteLaw(n)
-        Next
-        Answer(Pick(names(0)))
-        main.Button5.PerformClick()
-        main.Button1.PerformClick()
-        Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso Not main.BackgroundWorker3.IsBusy AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete))
-        Return main
-    End Function
 
     ''' <summary>What a click or a key raises where there is no PerformClick (tab strip, tray icon, key).</summary>
-    Private Shared Sub Raise(target As Object, handler As String, e As EventArgs)
-        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
-    End Sub
 
     Private Shared Function Shown(browser As WebBrowser) As String
         Return Uri.UnescapeDataString(browser.Url.ToString())

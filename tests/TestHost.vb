@@ -84,6 +84,11 @@ Module TestHost
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
+    ''' <summary>Calls a control's own protected On… method, for events that have no PerformClick.</summary>
+    Public Sub Raise(target As Object, handler As String, e As EventArgs)
+        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
     ''' <summary>Runs the body with Shift held, as Mono's X11 keyboard reports it to Control.ModifierKeys.</summary>
     Public Sub WithShift(body As Action)
         Dim kb = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)

@@ -6,12 +6,6 @@ Imports meldarix
 Public Class ToolbarTests
     Private Shared ReadOnly SJis As Encoding = Encoding.GetEncoding("Shift_JIS")
 
-    Friend Shared Sub OpenLaw(main As Form1, name As String)
-        Answer(Pick(name))
-        main.Button5.PerformClick()
-        main.Button1.PerformClick()
-        Assert.True(WaitFor(Function() Not main.BackgroundWorker3.IsBusy AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso main.WebBrowser1.Url.ToString().Contains(name & ".htm")))
-    End Sub
 
     Private Shared Function LawFile(name As String) As String
         Return Path.Combine(Data, "houritsu", name & ".htm")
@@ -58,9 +52,7 @@ Public Class ToolbarTests
     <Fact>
     Public Sub SaveAsAfterAnEditWritesThePhiCopy()
         UI(Sub()
-               Dim main = StartMain()
-               WriteLaw("甲法")
-               OpenLaw(main, "甲法")
+               Dim main = WithLaw("甲法")
                main.ToolStripTextBox11.Text = "書面"
                main.ToolStripButton30.PerformClick()
                main.ToolStripButton24.PerformClick()
