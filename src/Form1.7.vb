@@ -32,31 +32,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        条文調理師の使い方ToolStripMenuItem.PerformClick()
-    End Sub
 
-    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
-        TWebBrowser.GoBack()
-    End Sub
-
-    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click
-        TWebBrowser.GoForward()
-    End Sub
-
-    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
-        If HoureiPath = "" Or ToolStripTextBox3.Text = "" Then Exit Sub
-        SearchWord = ToolStripTextBox3.Text
-        HtmSearch()
-        TWebBrowser.Navigate(HoureiPath)
-    End Sub
-
-    Private Sub ToolStripButton23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton23.Click
-        Save.ShowDialog()
-    End Sub
-
-    Private Sub 倉庫に入れるToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 倉庫に入れるToolStripMenuItem.Click, 倉庫から出すToolStripMenuItem.Click
-        Form6.ModeNo = If(sender Is 倉庫に入れるToolStripMenuItem, 1, 2)
-        Form6.ShowDialog()
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged

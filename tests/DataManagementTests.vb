@@ -174,4 +174,28 @@ Public Class DataManagementTests
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
+    ''' <summary>Form6, the warehouse dialog that no menu offers any more, opened as its ModeNo says.</summary>
+    <Fact>
+    Public Sub WarehouseMovesALawInAndOut()
+        UI(Sub()
+               StartMain()
+               WriteLaw("甲法")
+               Dim move = Sub(mode As Byte)
+                              Answer(Sub(f)
+                                         AllControls(f).OfType(Of ListBox)().Single().SelectedItem = "甲法"
+                                         CType(f, Form6).Button1.PerformClick()
+                                         f.Close()
+                                     End Sub)
+                              Forms().Form6.ModeNo = mode
+                              Forms().Form6.ShowDialog()
+                          End Sub
+               move(1)
+               Assert.True(File.Exists(InData("souko", "甲法.htm")) AndAlso File.Exists(InData("souko", "甲法.xml")))
+               Assert.False(File.Exists(InData("houritsu", "甲法.htm")))
+               move(2)
+               Assert.True(File.Exists(InData("houritsu", "甲法.htm")))
+               Assert.False(File.Exists(InData("souko", "甲法.htm")))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
 End Class

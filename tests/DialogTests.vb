@@ -3,7 +3,7 @@ Imports System.Text
 Imports meldarix
 
 ''' <summary>The small dialogs: version information (Form15), user registration (Form12),
-''' カスタマイズ (Form14) and the quick-pick terms (Form20).</summary>
+''' カスタマイズ (Form14), the quick-pick terms (Form20) and the instructions page.</summary>
 Public Class DialogTests
     Private Shared ReadOnly SJis As Encoding = Encoding.GetEncoding("Shift_JIS")
 
@@ -104,6 +104,14 @@ Public Class DialogTests
                main.カラー条文ToolStripMenuItem1.PerformClick()
                Assert.Equal("労働", picks)
                Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+    <Fact>
+    Public Sub InstructionsItemShowsTheInstructionsPage()
+        UI(Sub()
+               Dim main = StartMain()
+               main.条文調理師の使い方ToolStripMenuItem.PerformClick()
+               Assert.True(WaitFor(Function() main.WebBrowser1.Url.ToString().EndsWith("sousa.htm")))
            End Sub)
     End Sub
 End Class

@@ -50,8 +50,9 @@ Public Class EngineTests
         UI(Sub()
                Dim main = WithSelection("書面")
                Dim saved = Function()
-                               Answer(Sub(f) DirectCast(f, Save).Button1.PerformClick())
-                               main.ToolStripButton23.PerformClick()
+                               ' The save prompt comes when the user goes to choose another law.
+                               Answer(Sub(f) DirectCast(f, Save).Button1.PerformClick(), Press(DialogResult.Cancel))
+                               main.Button5.PerformClick()
                                Return File.ReadAllText(Path.Combine(Data, "houritsu", "甲法.htm"), Encoding.GetEncoding("Shift_JIS"))
                            End Function
                main.ToolStripButton24.PerformClick()
