@@ -44,6 +44,7 @@ Public Class MainWindowTests
                               (main.ホワイト系ToolStripMenuItem1, "style")}
                    t.Item1.PerformClick()
                    Assert.Equal(File.ReadAllText(Path.Combine(css, t.Item2 & ".css")), File.ReadAllText(Path.Combine(css, "style1.css")))
+                   Assert.DoesNotContain("display", File.ReadAllText(Path.Combine(css, "style1.css")))
                Next
                Assert.Empty(Unexpected)
            End Sub)
