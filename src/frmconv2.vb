@@ -156,7 +156,7 @@ Public Class frmconv2
         For Each FName As String In Directory.GetFiles(frmconvm1.DataFPath & "\houritsu")
             Dim FileL As Integer = FName.Length
             Dim FileP As Integer = FName.LastIndexOf(".")
-            Dim FolderP As Integer = FName.LastIndexOf("\")
+            Dim FolderP As Integer = FName.LastIndexOf(Path.DirectorySeparatorChar)
             Dim FileN As Integer = FileP - FolderP
             ' Mid is 1-based. For "D:\h\x.htm" FolderP is 4 and FileP is 6, giving Mid(FName, 6,
             ' 1) = "x" and extension Mid(FName, 8, 3) = "htm".

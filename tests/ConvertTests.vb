@@ -45,8 +45,18 @@ Public Class ConvertTests
         UI(Sub()
                Dim main = WithTwoLaws()
                Dim output = Path.Combine(Data, "mobile")
-               Answer(Settings(output), Convert("甲法", "乙法"), Press(DialogResult.Yes), Press(DialogResult.OK))
+               Dim filtered As String() = Nothing, cleared As String() = Nothing
+               Answer(Settings(output), Sub(f)
+                                            Dim c = DirectCast(f, frmconv2)
+                                            c.TextBox1.Text = "甲"
+                                            filtered = ListItems(c)
+                                            c.TextBox1.Text = ""
+                                            cleared = ListItems(c)
+                                            Convert("甲法", "乙法")(f)
+                                        End Sub, Press(DialogResult.Yes), Press(DialogResult.OK))
                main.WindowsMobile変換ToolStripMenuItem.PerformClick()
+               Assert.Equal({"甲法"}, filtered)
+               Assert.Equal({"乙法", "甲法"}, cleared)
                Assert.Equal("変換終了", Messages.Last())
                For Each name In {"甲法", "乙法"}
                    Dim folder = Path.Combine(output, name)
