@@ -94,6 +94,11 @@ Partial Public Class Form1
         Dim DateLimit As Date      '期限（更新すべき）日付
         Dim o As Object
 
+        ' Mono lays an empty ToolStripTextBox out as wide as its text; this keeps the designer's widths.
+        ToolStripTextBox5.TextBox.MinimumSize = New Size(30, 0)
+        For Each t As ToolStripTextBox In {ToolStripTextBox6, ToolStripTextBox7, ToolStripTextBox8, ToolStripTextBox9, ToolStripTextBox10}
+            t.TextBox.MinimumSize = New Size(20, 0)
+        Next
         CDirectory = IO.Directory.GetCurrentDirectory()     'カレントフォルダ
         RegData = GetSetting("chouri", "reg", "pass", "")
         If RegData = "" Then

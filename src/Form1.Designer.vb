@@ -877,7 +877,7 @@ Partial Class Form1
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.ShowItemToolTips = True
         Me.MenuStrip1.Size = New System.Drawing.Size(1109, 24)
-        Me.MenuStrip1.TabIndex = 1
+        Me.MenuStrip1.TabIndex = 0
         Me.MenuStrip1.Text = "MenuStrip1"
         '
         'データ管理ToolStripMenuItem
@@ -2266,7 +2266,7 @@ Partial Class Form1
         Me.ToolStrip1.Location = New System.Drawing.Point(3, 24)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(1054, 25)
-        Me.ToolStrip1.TabIndex = 0
+        Me.ToolStrip1.TabIndex = 1
         '
         'ToolStripButton20
         '

@@ -235,6 +235,11 @@ Public Class Form7
 
     Private Sub Form7_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         M2 = 1
+        ' Mono lays an empty ToolStripTextBox out as wide as its text; this keeps the designer's widths.
+        ToolStripTextBox1.TextBox.MinimumSize = New Size(40, 0)
+        For Each t As ToolStripTextBox In {ToolStripTextBox2, ToolStripTextBox3, ToolStripTextBox4, ToolStripTextBox5, ToolStripTextBox6}
+            t.TextBox.MinimumSize = New Size(20, 0)
+        Next
 
     End Sub
 

@@ -93,6 +93,7 @@ Public Class MainWindowTests
     Public Sub ArticleJumpBar()
         UI(Sub()
                Dim main = WithLaw("試験法")
+               Assert.Equal({30, 20, 20, 20, 20, 20}, {main.ToolStripTextBox5, main.ToolStripTextBox6, main.ToolStripTextBox7, main.ToolStripTextBox8, main.ToolStripTextBox9, main.ToolStripTextBox10}.Select(Function(t) t.Width))
                main.ToolStripTextBox5.Text = "2"
                main.ToolStripTextBox8.Text = "1"
                main.ToolStripButton2.PerformClick()

@@ -16,6 +16,7 @@ Public Class ParallelTests
                main.ToolStripButton19.PerformClick()
                Dim f = Forms().Form7
                Assert.True(WaitFor(Function() f.Text = "試験法"))
+               Assert.Equal({40, 20, 20, 20, 20, 20}, {f.ToolStripTextBox1, f.ToolStripTextBox2, f.ToolStripTextBox3, f.ToolStripTextBox4, f.ToolStripTextBox5, f.ToolStripTextBox6}.Select(Function(t) t.Width))
                f.ToolStripButton2.PerformClick()
                f.ToolStripButton2.PerformClick()
                Assert.True(f.TreeView1.Nodes.Count > 0)

@@ -11,6 +11,7 @@ Public Class StartupTests
                Assert.NotEqual("", GetSetting("chouri", "reg", "sdate5"))
                Assert.True(Directory.Exists(Path.Combine(Data, "master")))
                Assert.True(main.GroupBox4.Enabled)
+               Assert.True(main.ToolStrip1.Top >= main.MenuStrip1.Bottom, "the tool bar lies under the menu bar")
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
