@@ -83,7 +83,7 @@ Partial Public Class Form1
 
         System.IO.File.Copy(original, dist, True)
 
-        WebBrowser1.Refresh()
+        TWebBrowser.Refresh()
 
     End Sub
 
@@ -99,7 +99,7 @@ Partial Public Class Form1
 
         System.IO.File.Copy(original, dist, True)
 
-        WebBrowser1.Refresh()
+        TWebBrowser.Refresh()
 
     End Sub
 
@@ -115,7 +115,7 @@ Partial Public Class Form1
 
         System.IO.File.Copy(original, dist, True)
 
-        WebBrowser1.Refresh()
+        TWebBrowser.Refresh()
 
     End Sub
 
@@ -131,7 +131,7 @@ Partial Public Class Form1
 
         System.IO.File.Copy(original, dist, True)
 
-        WebBrowser1.Refresh()
+        TWebBrowser.Refresh()
 
     End Sub
 
@@ -147,7 +147,7 @@ Partial Public Class Form1
 
         System.IO.File.Copy(original, dist, True)
 
-        WebBrowser1.Refresh()
+        TWebBrowser.Refresh()
 
     End Sub
 
@@ -164,7 +164,7 @@ Partial Public Class Form1
 
         System.IO.File.Copy(original, dist, True)
 
-        WebBrowser1.Refresh()
+        TWebBrowser.Refresh()
 
     End Sub
 
@@ -181,7 +181,7 @@ Partial Public Class Form1
 
         System.IO.File.Copy(original, dist, True)
 
-        WebBrowser1.Refresh()
+        TWebBrowser.Refresh()
 
     End Sub
 #End Region

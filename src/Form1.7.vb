@@ -591,13 +591,13 @@ Partial Public Class Form1
 
     Private Sub そのまま読み上げToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles そのまま読み上げToolStripMenuItem.Click
         ' The copy comes first so the clipboard holds the selection when the reader is started.
-        WebBrowser1.Document.ExecCommand("copy", False, Nothing)
+        TWebBrowser.Document.ExecCommand("copy", False, Nothing)
         Process.Start("C:\Program Files\JustSystems\TaroPremium11\JspVReader.exe")
 
     End Sub
 
     Private Sub 括弧を飛ばして読み上げToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 括弧を飛ばして読み上げToolStripMenuItem.Click
-        WebBrowser1.Document.ExecCommand("copy", False, Nothing)
+        TWebBrowser.Document.ExecCommand("copy", False, Nothing)
         Dim bfr As String
         bfr = Clipboard.GetText()
 
@@ -612,13 +612,13 @@ Partial Public Class Form1
     End Sub
 
     Private Sub そのまま読み上げToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles そのまま読み上げToolStripMenuItem1.Click
-        WebBrowser1.Document.ExecCommand("copy", False, Nothing)
+        TWebBrowser.Document.ExecCommand("copy", False, Nothing)
         Process.Start("C:\Program Files\JustSystems\TaroPremium11\JspVReader.exe")
 
     End Sub
 
     Private Sub 括弧を飛ばして読み上げToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 括弧を飛ばして読み上げToolStripMenuItem1.Click
-        WebBrowser1.Document.ExecCommand("copy", False, Nothing)
+        TWebBrowser.Document.ExecCommand("copy", False, Nothing)
         Dim bfr As String
         bfr = Clipboard.GetText()
 

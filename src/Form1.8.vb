@@ -223,6 +223,10 @@ vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
                 TTabPage = TabPage5
         End Select
 
+        ' The chosen tab's law becomes the one worked on, named as HtmShow names it.
+        HoureiPath = TabHouPath(TabNo - 1)
+        HoureiName = System.IO.Path.GetFileNameWithoutExtension(HoureiPath)
+
         Dim a As String
         a = TTabPage.Text
         ' A tab with empty text triggers Button5's click handler.

@@ -98,7 +98,7 @@ Public Class Form16
         Dim Ko As Integer = 0
         Dim Go As String = ""
         Dim ruilei As String = ""
-        Dim rui As String = Strings.Left(Form1.WebBrowser1.DocumentTitle, 3)
+        Dim rui As String = Strings.Left(TWebBrowser.DocumentTitle, 3)
 
         header = ""
         header2 = ""

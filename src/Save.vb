@@ -15,8 +15,8 @@ Public Class Save
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Edit mode is switched off in the page before the body HTML is read and written.
-        If EditEnable = 1 Then Form1.WebBrowser1.Navigate("javascript:document.body.contentEditable='false'; document.designMode='off'; void 0")
-        OverWrite(Form1.WebBrowser1.Document.Body.InnerHtml, Form1.WebBrowser1.DocumentTitle)
+        If EditEnable = 1 Then TWebBrowser.Navigate("javascript:document.body.contentEditable='false'; document.designMode='off'; void 0")
+        OverWrite(TWebBrowser.Document.Body.InnerHtml, TWebBrowser.DocumentTitle)
         EditEnable = 0
         Form1.ToolStripButton31.Text = "編集モード"
         Form1.編集モードにするToolStripMenuItem.Text = "編集モード"
@@ -37,8 +37,8 @@ Public Class Save
     ''' otherwise.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If EditEnable = 1 Then Form1.WebBrowser1.Navigate("javascript:document.body.contentEditable='false'; document.designMode='off'; void 0")
-        NewWrite(Form1.WebBrowser1.Document.Body.InnerHtml, Form1.WebBrowser1.DocumentTitle)
+        If EditEnable = 1 Then TWebBrowser.Navigate("javascript:document.body.contentEditable='false'; document.designMode='off'; void 0")
+        NewWrite(TWebBrowser.Document.Body.InnerHtml, TWebBrowser.DocumentTitle)
         EditEnable = 0
         Form1.ToolStripButton31.Text = "編集モード"
         Form1.編集モードにするToolStripMenuItem.Text = "編集モード"

@@ -15,6 +15,10 @@ Public Class MainWindowTests
         Return Uri.UnescapeDataString(browser.Url.ToString())
     End Function
 
+    Private Shared Function Law(name As String) As String
+        Return File.ReadAllText(Path.Combine(Data, "houritsu", name & ".htm"), Text.Encoding.GetEncoding("Shift_JIS"))
+    End Function
+
     <Fact>
     Public Sub TopResetsAndShiftTopTogglesIconOnlyToolbars()
         UI(Sub()
@@ -126,6 +130,11 @@ Public Class MainWindowTests
                Assert.True(main.TreeView1.Visible)
                Assert.False(main.TreeView2.Visible)
                Assert.Contains("試験法.htm", Shown(main.WebBrowser1))
+               Dim other = Law("別表法")
+               Answer(Press(DialogResult.OK))
+               Raise(main.ToolStrip3, "OnDoubleClick", EventArgs.Empty)
+               Assert.Contains(">第2条</A>", Law("試験法"))
+               Assert.Equal(other, Law("別表法"))
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
@@ -145,19 +154,31 @@ Public Class MainWindowTests
            End Sub)
     End Sub
 
+    ''' <summary>With a law in each of two tabs, the edit made in tab 2 is saved into tab 2's law.</summary>
     <Fact>
     Public Sub ClosingWithUnsavedEditsAsksToSaveFirst()
         UI(Sub()
-               Dim main = WithLaw("試験法")
+               Dim main = WithLaw("試験法", "別表法")
+               Dim first = Law("試験法")
+               Answer(Pick("別表法"))
+               main.TabControl1.SelectedIndex = 1
+               Raise(main.TabControl1, "OnClick", EventArgs.Empty)
+               main.Button1.PerformClick()
+               Assert.True(WaitFor(Function() main.TreeView2.Nodes.Count > 0 AndAlso main.WebBrowser2.ReadyState = WebBrowserReadyState.Complete))
                main.ToolStripButton31.PerformClick()
+               main.ToolStripTextBox11.Text = "書面"
+               main.ToolStripButton30.PerformClick()
+               main.赤ToolStripMenuItem.PerformClick()
                Dim asked As String = Nothing
                Answer(Sub(f)
                           asked = DirectCast(f, Save).TextBox1.Text
-                          Press(DialogResult.Cancel)(f)
+                          DirectCast(f, Save).Button1.PerformClick()
                       End Sub)
                main.Close()
-               Assert.Equal("試験法", asked)
+               Assert.Equal("別表法", asked)
                Assert.True(main.IsDisposed)
+               Assert.Contains("<FONT color=red>書面</FONT>", Law("別表法"))
+               Assert.Equal(first, Law("試験法"))
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
