@@ -12,8 +12,15 @@ Public Class Form10
         Return CHouName
     End Function
 
-    Private Sub Form10_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' The list is refilled and shown each time the window is shown, also when it is already open.
+    ''' </summary>
+    Public Shadows Sub Show()
+        ToolStripComboBox1.Items.Clear()
         ToolStripComboBox1.Items.AddRange(Form4.Laws(NamePart(), False))
+        ToolStripComboBox1.Visible = True
+        ToolStripComboBox1.Enabled = True
+        MyBase.Show()
     End Sub
 
     Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged

@@ -34,6 +34,19 @@ Public Class CitationTests
                Assert.Equal({"試験法"}, f.ToolStripComboBox1.Items.Cast(Of String)())
                f.ToolStripComboBox1.SelectedIndex = 0
                Assert.EndsWith("試験法.htm#" & Key(2), Shown(f))
+               ' A citation of the open law hides the list; a law named next, with Form10 still open,
+               ' shows it again, refilled.
+               Clipboard.SetText("第一条第一項")
+               main.一寸見ToolStripMenuItem.PerformClick()
+               Assert.False(f.ToolStripComboBox1.Visible)
+               WaitFor(Function() Shown(f).EndsWith("試験法.htm#" & Key(1, 1)))
+               Clipboard.SetText("別表法第二条第一項")
+               main.一寸見ToolStripMenuItem.PerformClick()
+               Assert.Same(f, Forms().Form10)
+               Assert.True(f.ToolStripComboBox1.Visible AndAlso f.ToolStripComboBox1.Enabled)
+               Assert.Equal({"別表法"}, f.ToolStripComboBox1.Items.Cast(Of String)())
+               f.ToolStripComboBox1.SelectedIndex = 0
+               Assert.True(WaitFor(Function() Shown(f).EndsWith("別表法.htm#" & Key(2, 1))))
            End Sub)
     End Sub
 
