@@ -566,12 +566,13 @@ Partial Public Class Form1
 
                     ' The master copy overwrites the displayed law, and the law's bookmark file is
                     ' then removed.
+                    If Not System.IO.File.Exists(DataFolderPath + "master\" + HoureiName + ".htm") Then
+                        MsgBox("表示されている法令はマスターファイルがないため初期化できません。", MsgBoxStyle.Critical, "条文調理師")
+                        Return
+                    End If
                     System.IO.File.Copy(DataFolderPath + "master\" + HoureiName + ".htm", HoureiPath, True)
                     If System.IO.File.Exists(DataFolderPath + "houritsu\" + HoureiName + ".txt") Then
                         System.IO.File.Delete(DataFolderPath + "houritsu\" + HoureiName + ".txt")
-
-                    Else
-                        MsgBox("表示されている法令はマスターファイルがないため初期化できません。", MsgBoxStyle.Critical, "条文調理師")
                     End If
                     ' The view is reloaded and the counters are cleared so the bookmark list
                     ' matches the reset file.

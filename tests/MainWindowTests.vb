@@ -3,13 +3,9 @@ Imports System.Reflection
 Imports meldarix
 
 ''' <summary>The main window's own controls: TOP, themes, keywords from the clipboard, panes and
-''' splitter, the article jump bar, the five tabs, the tray menu, closing, and the two screens the
+''' splitter, the article jump bar, the five tabs, resetting a law, the tray menu, closing, and the two screens the
 ''' program does not start itself.</summary>
 Public Class MainWindowTests
-
-    ''' <summary>Starts the main window with these coloured laws and the first one open in tab 1.</summary>
-
-    ''' <summary>What a click or a key raises where there is no PerformClick (tab strip, tray icon, key).</summary>
 
     Private Shared Function Shown(browser As WebBrowser) As String
         Return Uri.UnescapeDataString(browser.Url.ToString())
@@ -195,6 +191,27 @@ Public Class MainWindowTests
                Forms().msgdlg.Show()
                Assert.Equal("データを移動しています。しばらくお待ちください。", Forms().msgdlg.Label1.Text)
                Forms().msgdlg.Close()
+           End Sub)
+    End Sub
+    <Fact>
+    Public Sub ResetCopiesTheMasterAndRefusesACopyWithoutOne()
+        UI(Sub()
+               Dim main = WithLaw("甲法")
+               Dim file = Path.Combine(Data, "houritsu", "甲法.htm")
+               Dim master = Path.Combine(Data, "master", "甲法.htm")
+               IO.File.Copy(file, master)
+               IO.File.WriteAllText(file, "edited")
+               Answer(Press(DialogResult.Yes))
+               main.ToolStripButton33.PerformClick()
+               Assert.Equal(IO.File.ReadAllText(master), IO.File.ReadAllText(file))
+               WriteLaw("φ甲法")
+               OpenLaw(main, "φ甲法")
+               Dim copy = Law("φ甲法")
+               Answer(Press(DialogResult.Yes), Press(DialogResult.OK))
+               main.ToolStripButton33.PerformClick()
+               Assert.Equal("表示されている法令はマスターファイルがないため初期化できません。", Messages.Last())
+               Assert.Equal(copy, Law("φ甲法"))
+               Assert.Empty(Unexpected)
            End Sub)
     End Sub
 End Class
