@@ -450,6 +450,9 @@ Partial Public Class Form1
         IO.File.Copy(HoureiPath, DataFolderPath & "houritsu\HTMTemp3.htm", True)
         IO.File.Copy(HoureiPath, DataFolderPath & "houritsu\HTMTemp.htm", True)
         Form7.Show()
+        ' The tree of a law shown before is cleared, and M2 makes 目次表示 build it again from the new copy.
+        Form7.TreeView1.Nodes.Clear()
+        Form7.M2 = 1
         Form7.WebBrowser1.Navigate(DataFolderPath & "houritsu\HTMTemp3.htm")
         Form7.ToolStripTextBox1.Focus()
 

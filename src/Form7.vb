@@ -40,6 +40,8 @@ Public Class Form7
             ' Only lines with an anchor whose name is a digit 1–8 and six zeros are kept; nothing
             ' else on the page reaches the table of contents.
             If Regex.IsMatch(Buf, "a name=[1-8]000000", RegexOptions.IgnoreCase) Then
+                Buf = Regex.Replace(Buf, "<span class=""b"">", "<b>", RegexOptions.IgnoreCase)
+                Buf = Regex.Replace(Buf, "<span class=b>", "<b>", RegexOptions.IgnoreCase)
                 Buf = Regex.Replace(Buf, "<td.+?<a name=", "<a name=", RegexOptions.IgnoreCase)
                 Buf = Regex.Replace(Buf, "<div.+?>", "", RegexOptions.IgnoreCase)
                 ' An "inyo" link keeps only its text plus ▲; the captured text ends in "<", so the

@@ -35,7 +35,7 @@ Public Class LawSiteTests
     Implements IClassFixture(Of LawSite)
 
     ''' <summary>Searches the name in the search box, opens the first law found and colourizes it.</summary>
-    Private Shared Sub Colourize(main As Form1, name As String, ParamArray answers() As Action(Of Form))
+    Friend Shared Sub Colourize(main As Form1, name As String, ParamArray answers() As Action(Of Form))
         main.ToolStripTextBox4.Text = name
         main.ToolStripButton18.PerformClick()
         WaitFor(Function() TWebBrowser.ReadyState = WebBrowserReadyState.Complete)
