@@ -434,13 +434,14 @@ Partial Public Class Form1
         If Htext = "" Then MsgBox("検索する法令名を入力してください。", MsgBoxStyle.Exclamation) : Exit Sub
         Dim sjis As Encoding = Encoding.GetEncoding("shift_jis")
         Dim EncHtext As String = HttpUtility.UrlEncode(Htext, sjis)
+        ' The tree is cleared first: Mono raises AfterSelect while clearing, which navigates to an anchor.
+        TTreeView.Nodes.Clear()
         ' H_NAME is the last parameter, so the encoded name is simply appended to the end.
         TWebBrowser.Navigate("http://law.e-gov.go.jp/cgi-bin/idxsearch.cgi?&H_NAME_SUBMIT=%8C%9F%8D%F5&H_NAME_YOMI=%82%A0&H_NO_GENGO=H&H_NO_YEAR=0&H_NO_TYPE=2&H_NO_NO=&H_CTG=1&H_YOMI_GUN=1&H_CTG_GUN=1&H_RYAKU=1&H_NAME=" & EncHtext)
         ' The previous law is cleared so the panel toggle and the tree no longer refer to it.
         HoureiName = ""
         HoureiPath = ""
         TTabPage.Text = ""
-        TTreeView.Nodes.Clear()
         DataInitialize()
     End Sub
 

@@ -46,9 +46,10 @@ Partial Public Class Form1
             End If
         Else
             '  初期化の処理
+            ' The tree is cleared first: Mono raises AfterSelect while clearing, which navigates to an anchor.
+            TreeView1.Nodes.Clear()
             TWebBrowser.Navigate(DataPath & "top.htm")
             SplitContainer1.SplitterDistance = 200
-            TreeView1.Nodes.Clear()
             ToolStripButton16.Checked = False
             M = 1
             HTMNewWindow = 0

@@ -121,4 +121,24 @@ Public Class LawSiteTests
                Assert.Equal({"検索する法令名を入力してください。"}, Messages)
            End Sub)
     End Sub
+    <Fact>
+    Public Sub TopAndTheSiteSearchLeaveAnOpenLaw()
+        UI(Sub()
+               Dim main = StartMain()
+               Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
+               OpenLaw(main, "地域文書館設置法(平成12年11月20日)")
+               main.ToolStripButton20.PerformClick()
+               ' Both navigations are given time to end.
+               WaitFor(Function() False, 1000)
+               Assert.EndsWith("houritsu/top.htm", TWebBrowser.Url.ToString())
+               Assert.Equal(0, main.TreeView1.Nodes.Count)
+               OpenLaw(main, "地域文書館設置法(平成12年11月20日)")
+               main.ToolStripTextBox4.Text = "文書館"
+               main.ToolStripButton18.PerformClick()
+               WaitFor(Function() False, 1000)
+               Assert.Contains("idxsearch.cgi", TWebBrowser.Url.ToString())
+               Assert.Contains("地域文書館設置法", TWebBrowser.Document.Body.InnerHtml)
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
 End Class
