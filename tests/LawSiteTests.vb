@@ -30,7 +30,8 @@ Public Class LawSite
     End Sub
 End Class
 
-''' <summary>Colourizing from the law-data site (カラー･データ化) and its name search.</summary>
+''' <summary>Colourizing from the law-data site (カラー･データ化), its name search, and TOP and the keyword
+''' search with site laws.</summary>
 Public Class LawSiteTests
     Implements IClassFixture(Of LawSite)
 
@@ -138,6 +139,22 @@ Public Class LawSiteTests
                WaitFor(Function() False, 1000)
                Assert.Contains("idxsearch.cgi", TWebBrowser.Url.ToString())
                Assert.Contains("地域文書館設置法", TWebBrowser.Document.Body.InnerHtml)
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+    <Fact>
+    Public Sub KeywordSearchOfTheLastColouredLaw()
+        UI(Sub()
+               Dim main = StartMain()
+               Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
+               Colourize(main, "図書館資料保全法", Press(DialogResult.OK))
+               Answer(Pick("図書館資料保全法(平成23年6月24日)"))
+               main.Button6.PerformClick()
+               main.TextBox1.Text = "保全計画"
+               main.TextBox2.Text = "公表"
+               main.Button2.PerformClick()
+               Assert.Equal("図書館資料保全法(平成23年6月24日) のキーワード検索", Forms().Form2.Text)
+               Assert.Contains("<Joubun title=""図書館資料保全法(", File.ReadAllText(Path.Combine(Data, "houritsu", "XMLTmp.xml"), Text.Encoding.GetEncoding("Shift_JIS")))
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
