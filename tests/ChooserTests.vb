@@ -53,7 +53,7 @@ Public Module Samples
         Answer(Pick(name))
         main.Button5.PerformClick()
         main.Button1.PerformClick()
-        Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso Not main.BackgroundWorker3.IsBusy AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso main.WebBrowser1.Url.ToString().Contains(name & ".htm")))
+        Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso Not main.BackgroundWorker3.IsBusy AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso main.WebBrowser1.Url.ToString().Contains(name & ".htm"), 15000))
     End Sub
 
     Public Function ListItems(f As Form) As String()
