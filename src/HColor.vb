@@ -220,6 +220,8 @@ Module HColor
                 If IO.File.Exists(ComboTamp) Then
                     Form1.ComboBox2.Items.Insert(0, SelLaw)
                     Form1.ComboBox2.SelectedIndex = 0
+                    ' Mono keeps index 0 selected through the Insert, so no SelectedIndexChanged sets it.
+                    Module1.SelLawX = SelLaw
                 End If
             Else
 

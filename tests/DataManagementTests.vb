@@ -174,6 +174,7 @@ Public Class DataManagementTests
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
+
     ''' <summary>Form6, the warehouse dialog that no menu offers any more, opened as its ModeNo says.</summary>
     <Fact>
     Public Sub WarehouseMovesALawInAndOut()

@@ -106,6 +106,7 @@ Public Class DialogTests
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
+
     <Fact>
     Public Sub InstructionsItemShowsTheInstructionsPage()
         UI(Sub()

@@ -122,6 +122,7 @@ Public Class LawSiteTests
                Assert.Equal({"検索する法令名を入力してください。"}, Messages)
            End Sub)
     End Sub
+
     <Fact>
     Public Sub TopAndTheSiteSearchLeaveAnOpenLaw()
         UI(Sub()
@@ -142,6 +143,7 @@ Public Class LawSiteTests
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
+
     <Fact>
     Public Sub KeywordSearchOfTheLastColouredLaw()
         UI(Sub()
@@ -156,6 +158,19 @@ Public Class LawSiteTests
                Assert.Equal("図書館資料保全法(平成23年6月24日) のキーワード検索", Forms().Form2.Text)
                Assert.Contains("<Joubun title=""図書館資料保全法(", File.ReadAllText(Path.Combine(Data, "houritsu", "XMLTmp.xml"), Text.Encoding.GetEncoding("Shift_JIS")))
                Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    ''' <summary>The law list of 法令の表示 is still empty, while the keyword search's already holds a law.</summary>
+    <Fact>
+    Public Sub ColouringAsTheFirstLawOfTheSessionIsSearchedNext()
+        UI(Sub()
+               Dim main = StartMain()
+               WriteLaw("試験法")
+               Answer(Pick("試験法"))
+               main.Button6.PerformClick()
+               Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
+               Assert.Equal("地域文書館設置法(平成12年11月20日)", SelLawX)
            End Sub)
     End Sub
 End Class

@@ -193,6 +193,7 @@ Public Class MainWindowTests
                Forms().msgdlg.Close()
            End Sub)
     End Sub
+
     <Fact>
     Public Sub ResetCopiesTheMasterAndRefusesACopyWithoutOne()
         UI(Sub()
