@@ -441,6 +441,7 @@ Partial Public Class Form1
         ' The previous law is cleared so the panel toggle and the tree no longer refer to it.
         HoureiName = ""
         HoureiPath = ""
+        TabHouPath(TabNo - 1) = ""
         TTabPage.Text = ""
         DataInitialize()
     End Sub

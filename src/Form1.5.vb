@@ -47,7 +47,7 @@ Partial Public Class Form1
         Else
             '  初期化の処理
             ' The tree is cleared first: Mono raises AfterSelect while clearing, which navigates to an anchor.
-            TreeView1.Nodes.Clear()
+            TTreeView.Nodes.Clear()
             TWebBrowser.Navigate(DataPath & "top.htm")
             SplitContainer1.SplitterDistance = 200
             ToolStripButton16.Checked = False
@@ -57,6 +57,7 @@ Partial Public Class Form1
             Me.Text = FTitle
             HoureiName = ""
             HoureiPath = ""
+            TabHouPath(TabNo - 1) = ""
             EditEnable = 0
             EditOR = 0
             EditOK = 0

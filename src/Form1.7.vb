@@ -101,9 +101,9 @@ Partial Public Class Form1
 
     Private Sub ToolStripButton22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton22.Click
         TreeView1.BeginUpdate()
-        TreeView1.CollapseAll()
+        TTreeView.CollapseAll()
         ' The root is reopened so the top level stays visible. This needs at least one root node.
-        TreeView1.Nodes(0).Expand()
+        TTreeView.Nodes(0).Expand()
         TreeView1.EndUpdate()
     End Sub
 

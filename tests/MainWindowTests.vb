@@ -131,6 +131,20 @@ Public Class MainWindowTests
                Raise(main.ToolStrip3, "OnDoubleClick", EventArgs.Empty)
                Assert.Contains(">第2条</A>", Law("試験法"))
                Assert.Equal(other, Law("別表法"))
+               main.TabControl1.SelectedIndex = 1
+               Raise(main.TabControl1, "OnClick", EventArgs.Empty)
+               Dim expanded = Function() main.TreeView2.Nodes(0).Nodes.Cast(Of TreeNode).Count(Function(t) t.Nodes.Count > 0 AndAlso t.IsExpanded)
+               main.ToolStripButton21.PerformClick()
+               Assert.NotEqual(0, expanded())
+               main.ToolStripButton22.PerformClick()
+               Assert.Equal(0, expanded())
+               main.ToolStripButton20.PerformClick()
+               Assert.Equal({True, False}, {main.TreeView1.Nodes.Count > 0, main.TreeView2.Nodes.Count > 0})
+               main.TabControl1.SelectedIndex = 0
+               Raise(main.TabControl1, "OnClick", EventArgs.Empty)
+               main.TabControl1.SelectedIndex = 1
+               Raise(main.TabControl1, "OnClick", EventArgs.Empty)
+               Assert.Equal("", HoureiPath)
                Assert.Empty(Unexpected)
            End Sub)
     End Sub
