@@ -94,17 +94,17 @@ Partial Public Class Form1
 
 
     Private Sub ToolStripButton21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton21.Click
-        TreeView1.BeginUpdate()
+        TTreeView.BeginUpdate()
         TTreeView.ExpandAll()
-        TreeView1.EndUpdate()
+        TTreeView.EndUpdate()
     End Sub
 
     Private Sub ToolStripButton22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton22.Click
-        TreeView1.BeginUpdate()
+        TTreeView.BeginUpdate()
         TTreeView.CollapseAll()
         ' The root is reopened so the top level stays visible. This needs at least one root node.
         TTreeView.Nodes(0).Expand()
-        TreeView1.EndUpdate()
+        TTreeView.EndUpdate()
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView2.AfterSelect, TreeView3.AfterSelect, TreeView4.AfterSelect, TreeView5.AfterSelect, TreeView1.AfterSelect
