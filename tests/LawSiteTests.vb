@@ -149,6 +149,8 @@ Public Class LawSiteTests
         UI(Sub()
                Dim main = StartMain()
                Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
+               ' Its XML from an earlier session is there before the worker writes it again.
+               File.WriteAllText(Path.Combine(Data, "houritsu", "図書館資料保全法(平成23年6月24日).xml"), "")
                Colourize(main, "図書館資料保全法", Press(DialogResult.OK))
                Answer(Pick("図書館資料保全法(平成23年6月24日)"))
                main.Button6.PerformClick()
@@ -169,6 +171,8 @@ Public Class LawSiteTests
                WriteLaw("試験法")
                Answer(Pick("試験法"))
                main.Button6.PerformClick()
+               ' Its XML from an earlier session is there before the worker writes it again.
+               File.WriteAllText(Path.Combine(Data, "houritsu", "地域文書館設置法(平成12年11月20日).xml"), "")
                Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
                Assert.Equal("地域文書館設置法(平成12年11月20日)", SelLawX)
            End Sub)
