@@ -492,8 +492,9 @@ Partial Public Class Form1
             MsgBox(err.ToString, , "条文調理師")
         End Try
 
-        ' Throws if BackgroundWorker3 is still busy from an earlier call.
-        BackgroundWorker3.RunWorkerAsync()
+        ' A worker still busy from an earlier call has not built the tree yet; it builds it from this
+        ' law's data.
+        If Not BackgroundWorker3.IsBusy Then BackgroundWorker3.RunWorkerAsync()
 
     End Sub
 

@@ -63,11 +63,11 @@ Partial Public Class Form1
             MsgBox(MSS & vbCrLf & "は法令名に含まれるため、キーワードとして使えません。", vbCritical + vbOKOnly, "キーワードエラーです。")
 
             If MSF = 1 Then
-                TextBox1.Focus()
+                TextBox7.Focus()
             ElseIf MSF = 2 Then
-                TextBox2.Focus()
+                TextBox8.Focus()
             ElseIf MSF = 3 Then
-                TextBox3.Focus()
+                TextBox9.Focus()
             End If
 
             KWF = 1
@@ -194,6 +194,7 @@ Partial Public Class Form1
                 StWrite.Close()
                 StRead.Close()
             Catch ex As Exception
+                MsgBox(ex.Message, , "条文調理師")
                 Exit Sub
 
             End Try
@@ -424,32 +425,32 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox7_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.DoubleClick
-        TextBox7.SelectAll()
+        TextBox1.SelectAll()
 
     End Sub
 
     Private Sub TextBox7_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.GotFocus
-        TextBox7.SelectAll()
+        TextBox1.SelectAll()
 
     End Sub
 
     Private Sub TextBox8_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.DoubleClick
-        TextBox8.SelectAll()
+        TextBox2.SelectAll()
 
     End Sub
 
     Private Sub TextBox8_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
-        TextBox8.SelectAll()
+        TextBox2.SelectAll()
 
     End Sub
 
     Private Sub TextBox9_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.DoubleClick
-        TextBox9.SelectAll()
+        TextBox3.SelectAll()
 
     End Sub
 
     Private Sub TextBox9_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.GotFocus
-        TextBox9.SelectAll()
+        TextBox3.SelectAll()
 
     End Sub
 
@@ -472,7 +473,7 @@ Partial Public Class Form1
 
             If Seiki = 1 Then
                 Dim EXPW As String = SearchWord
-                DstInW = Regex.Replace(InW, "(.*)(" & SearchWord & ")(.*$)", "<span class=""sw1"">★($2)★</span>", RegexOptions.IgnoreCase)
+                DstInW = Regex.Replace(InW, "(.*)(" & SearchWord & ")(.*$)", "$1<span class=""sw1"">★($2)★</span>$3", RegexOptions.IgnoreCase)
 
             Else
                 DstInW = InW.Replace(SearchWord, "<span class=""sw1"">★" & SearchWord & "★</span>")
@@ -506,8 +507,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Rewrites tsutatsu.xsl on every call. The XPath keeps only Honbun elements that contain every
-    ''' given keyword. The text boxes are read untrimmed, and the method relies on KWCheck2 having
-    ''' already shifted their contents.
+    ''' given keyword. The text boxes are read trimmed, as KWCheck2 reads them, and the method
+    ''' relies on KWCheck2 having already shifted their contents.
     ''' </summary>
     Private Sub TXslSet()
 
@@ -527,9 +528,9 @@ Partial Public Class Form1
 
         Dim sw1 As StreamWriter
 
-        KW1 = TextBox7.Text
-        KW2 = TextBox8.Text
-        KW3 = TextBox9.Text
+        KW1 = Trim(TextBox7.Text)
+        KW2 = Trim(TextBox8.Text)
+        KW3 = Trim(TextBox9.Text)
 
         xsl = ""
 

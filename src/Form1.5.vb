@@ -463,14 +463,15 @@ Partial Public Class Form1
             If bMatch Then SData = Regex.Replace(SData, "十", "0")
             SData = Regex.Replace(SData, "十$", "10")
 
-            bMatch = Regex.IsMatch(SData, "^百$")
+            ' A 百 right after 千 is read as at the start: 千百 becomes 千100 and then 1100.
+            bMatch = Regex.IsMatch(SData, "(^|千)百$")
             If bMatch Then SData = Regex.Replace(SData, "百", "100")
             ' The two-digit check must run before the one-digit one, which would also match: 百23
             ' becomes 123 here, while 百3 becomes 103 below. Once 百 is replaced, the later patterns
             ' no longer match.
-            bMatch = Regex.IsMatch(SData, "^百[0-9]{2}")
+            bMatch = Regex.IsMatch(SData, "(^|千)百[0-9]{2}")
             If bMatch Then SData = Regex.Replace(SData, "百", "1")
-            bMatch = Regex.IsMatch(SData, "^百[0-9]{1}")
+            bMatch = Regex.IsMatch(SData, "(^|千)百[0-9]{1}")
             If bMatch Then SData = Regex.Replace(SData, "百", "10")
             ' The same order applies with a leading digit: 3百10 becomes 310, 3百 becomes 300, and
             ' 3百5 becomes 305.
@@ -495,6 +496,11 @@ Partial Public Class Form1
             If bMatch Then SData = Regex.Replace(SData, "千", "0")
             bMatch = Regex.IsMatch(SData, "[2-9]千[0-9]{1}")
             If bMatch Then SData = Regex.Replace(SData, "千", "00")
+            ' A lone 千 is 1000, and 2千 becomes 2000.
+            bMatch = Regex.IsMatch(SData, "^千$")
+            If bMatch Then SData = Regex.Replace(SData, "千", "1000")
+            bMatch = Regex.IsMatch(SData, "[2-9]千$")
+            If bMatch Then SData = Regex.Replace(SData, "千", "000")
 
             Return SData
         End If

@@ -133,7 +133,7 @@ Partial Public Class Form1
             LocalCN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)項.*", "$3")
             LocalKN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)項.*", "$4")
 
-        ElseIf Regex.IsMatch(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*") Then
+        ElseIf Regex.IsMatch(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*") And Not Regex.IsMatch(CBDataN, "号") Then
             LocalGMJ = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*", "$1")
             LocalDanN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*", "$2")
             LocalCN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*", "$3")
@@ -156,9 +156,9 @@ Partial Public Class Form1
             LocalDanN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+)第([一二三四五六七八九十]+)項.*", "$2")
             LocalKN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+)第([一二三四五六七八九十]+)項.*", "$3")
 
-        ElseIf Regex.IsMatch(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*") Then
-            LocalGMJ = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+).*", "$1")
-            LocalDanN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+).*", "$2")
+        ElseIf Regex.IsMatch(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*") And Not Regex.IsMatch(CBDataN, "号") Then
+            LocalGMJ = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*", "$1")
+            LocalDanN = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*", "$2")
 
         ElseIf Regex.IsMatch(CBDataN, "第([一二三四五六七八九十百千]+)条第([一二三四五六七八九十]+)項第([一二三四五六七八九十]+)号の([一二三四五六七八九十百千]+).*") Then
             LocalGMJ = Regex.Replace(CBDataN, "第([一二三四五六七八九十百千]+)条第([一二三四五六七八九十]+)項第([一二三四五六七八九十]+)号の([一二三四五六七八九十百千]+).*", "$1")
@@ -238,6 +238,7 @@ Partial Public Class Form1
             CBDataN = Replace(CBDataN, "７", "7")
             CBDataN = Replace(CBDataN, "８", "8")
             CBDataN = Replace(CBDataN, "９", "9")
+            CBDataN = Replace(CBDataN, "０", "0")
 
             If Regex.IsMatch(CBDataN, "第(\d+)条の(\d+)の(\d+)第(\d+)項第(\d+)号の(\d+)") Then
                 LocalGMJ = Regex.Replace(CBDataN, "第(\d+)条の(\d+)の(\d+)第(\d+)項第(\d+)号の(\d+).*", "$1")

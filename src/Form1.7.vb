@@ -62,7 +62,7 @@ Partial Public Class Form1
     Private Sub 検索ウィンドウ表示ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 検索ウィンドウ表示ToolStripMenuItem.Click
         ' The loop pumps messages until the page has loaded, because the find box can only be
         ' opened on a complete document.
-        Do While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        Do While TWebBrowser.ReadyState <> WebBrowserReadyState.Complete
             Debug.Print(TWebBrowser.ReadyState)
             Application.DoEvents()
         Loop
@@ -160,7 +160,7 @@ Partial Public Class Form1
 
     Private Sub 通達の登録ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 通達の登録ToolStripMenuItem.Click
         MsgBox("取り込む通達が格納されているフォルダを指定してください。", MsgBoxStyle.OkOnly, "条文調理師")
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' Choosing exactly this path is refused, so the store is not imported into itself.
         If FolderBrowserDialog1.SelectedPath = IO.Path.GetFullPath(DataFolderPath + "tsutatsu") Then
             MsgBox("フォルダの指定先が無効です。", MsgBoxStyle.Critical)
@@ -171,7 +171,7 @@ Partial Public Class Form1
 
     Private Sub 通達の個別登録ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 通達の個別登録ToolStripMenuItem.Click
         MsgBox("取り込む通達のフォルダを指定してください。", MsgBoxStyle.OkOnly, "条文調理師")
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Gettsu()
     End Sub
     Private Sub GetTsuAll()

@@ -157,8 +157,9 @@ vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
         Dim pTxtRange As mshtml.IHTMLTxtRange
         pSel = pDoc2.selection
         pTxtRange = pSel.createRange()
-        ' Copies the raw fragment only, without html, head or style wrappers.
-        Clipboard.SetText(pTxtRange.htmlText())
+        ' Copies the raw fragment only, without html, head or style wrappers; with nothing selected
+        ' the clipboard is left as it is.
+        If pTxtRange.htmlText() <> "" Then Clipboard.SetText(pTxtRange.htmlText())
     End Sub
 #End Region
 

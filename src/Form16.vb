@@ -150,7 +150,7 @@ Public Class Form16
                 mystr = Trim(mystr)
 
                 If System.Text.RegularExpressions.Regex.IsMatch(mystr, "^[施|法|令]") Or _
-                    System.Text.RegularExpressions.Regex.IsMatch(mystr, "^" & rui & "") Then
+                    System.Text.RegularExpressions.Regex.IsMatch(mystr, "^" & Regex.Escape(rui) & "") Then
                     ' Cut to 50 characters before KSChange and to 48 plus "...." after it.
                     ' KSChange works through KanSanOut and KanSanIn, so the set and read must stay
                     ' in this order.

@@ -127,7 +127,7 @@ Public Class Form2
                 cbData2 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)項.*", "$2")
                 cbData3 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)項.*", "$3")
                 cbData4 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)項.*", "$4")
-            ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*") Then
+            ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*") And Not System.Text.RegularExpressions.Regex.IsMatch(cbData, "号") Then
                 cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*", "$1")
                 cbData2 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*", "$2")
                 cbData3 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)の([一二三四五六七八九十百千]+).*", "$3")
@@ -147,9 +147,9 @@ Public Class Form2
                 cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+)第([一二三四五六七八九十]+)項.*", "$1")
                 cbData2 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+)第([一二三四五六七八九十]+)項.*", "$2")
                 cbData4 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+)第([一二三四五六七八九十]+)項.*", "$3")
-            ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*") Then
-                cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+).*", "$1")
-                cbData2 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十]+).*", "$2")
+            ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*") And Not System.Text.RegularExpressions.Regex.IsMatch(cbData, "号") Then
+                cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*", "$1")
+                cbData2 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*", "$2")
             ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条第([一二三四五六七八九十]+)項第([一二三四五六七八九十]+)号の([一二三四五六七八九十百千]+).*") Then
                 cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条第([一二三四五六七八九十]+)項第([一二三四五六七八九十]+)号の([一二三四五六七八九十百千]+).*", "$1")
                 cbData4 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条第([一二三四五六七八九十]+)項第([一二三四五六七八九十]+)号の([一二三四五六七八九十百千]+).*", "$2")
@@ -185,7 +185,7 @@ Public Class Form2
             ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)号.*") Then
                 cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)号.*", "$1")
                 cbData2 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)号.*", "$2")
-                cbData5 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)号.*", "$1")
+                cbData5 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+)第([一二三四五六七八九十]+)号.*", "$3")
             ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*") Then
                 cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*", "$1")
                 cbData2 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条の([一二三四五六七八九十百千]+).*", "$2")
@@ -209,6 +209,7 @@ Public Class Form2
                 cbData = Replace(cbData, "７", "7")
                 cbData = Replace(cbData, "８", "8")
                 cbData = Replace(cbData, "９", "9")
+                cbData = Replace(cbData, "０", "0")
                 ' Uses the same slot order and the same first-match rule as the kanji chain.
                 If System.Text.RegularExpressions.Regex.IsMatch(cbData, "第(\d+)条の(\d+)の(\d+)第(\d+)項第(\d+)号の(\d+)") Then
                     cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第(\d+)条の(\d+)の(\d+)第(\d+)項第(\d+)号の(\d+).*", "$1")
@@ -283,7 +284,7 @@ Public Class Form2
             End If
             ' An item cited without a paragraph is filed under paragraph 1, so 第三条第二号 becomes
             ' paragraph 1, item 2.
-            If cbData4 = 0 And cbData1 > 0 And cbData5 > 0 Then
+            If Val(cbData4) = 0 And Val(cbData1) > 0 And Val(cbData5) > 0 Then
                 cbData4 = 1
             End If
             ' Field widths are article 4, each の branch 3, paragraph 5, item 9 and item branch 3.
@@ -370,15 +371,16 @@ Public Class Form2
             SData = System.Text.RegularExpressions.Regex.Replace(SData, "十", "0")
         End If
         SData = System.Text.RegularExpressions.Regex.Replace(SData, "十$", "10")
-        If System.Text.RegularExpressions.Regex.IsMatch(SData, "^百$") Then
+        ' A 百 right after 千 is read as at the start: 千百 becomes 千100 and then 1100.
+        If System.Text.RegularExpressions.Regex.IsMatch(SData, "(^|千)百$") Then
             SData = System.Text.RegularExpressions.Regex.Replace(SData, "百", "100")
         End If
         ' Tens are already digits here. Two following digits are tested before one, because
         ' [0-9]{1} also matches when two follow: 百十五 (百15) gives 115 and 百五 gives 105.
-        If System.Text.RegularExpressions.Regex.IsMatch(SData, "^百[0-9]{2}") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(SData, "(^|千)百[0-9]{2}") Then
             SData = System.Text.RegularExpressions.Regex.Replace(SData, "百", "1")
         End If
-        If System.Text.RegularExpressions.Regex.IsMatch(SData, "^百[0-9]{1}") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(SData, "(^|千)百[0-9]{1}") Then
             SData = System.Text.RegularExpressions.Regex.Replace(SData, "百", "10")
         End If
         ' A digit before 百 is a multiplier: 二百三十 (2百30) gives 230, 二百 gives 200 and 二百三 gives 203.
@@ -411,6 +413,13 @@ Public Class Form2
         End If
         If System.Text.RegularExpressions.Regex.IsMatch(SData, "[2-9]千[0-9]{1}") Then
             SData = System.Text.RegularExpressions.Regex.Replace(SData, "千", "00")
+        End If
+        ' A lone 千 is 1000, and 2千 becomes 2000.
+        If System.Text.RegularExpressions.Regex.IsMatch(SData, "^千$") Then
+            SData = System.Text.RegularExpressions.Regex.Replace(SData, "千", "1000")
+        End If
+        If System.Text.RegularExpressions.Regex.IsMatch(SData, "[2-9]千$") Then
+            SData = System.Text.RegularExpressions.Regex.Replace(SData, "千", "000")
         End If
 
 

@@ -129,9 +129,10 @@ Public Class Form6
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ListBox1.Items.Clear()
+        ' As in ListUpDate, a missing houritsu or souko folder leaves the list empty.
+        If IO.Directory.Exists(DataFolderPath & "\houritsu") = False Or IO.Directory.Exists(DataFolderPath & "\souko") = False Then Exit Sub
         If ModeNo = 1 Then
-            ' There is no folder check here, so GetFiles throws if the folder is missing. The
-            ' exclusions and the filter compare case-sensitively, and an empty filter matches
+            ' The exclusions and the filter compare case-sensitively, and an empty filter matches
             ' every name.
             For Each files As String In System.IO.Directory.GetFiles(DataFolderPath & "\houritsu")
                 Dim charcount As Integer = files.Length

@@ -152,6 +152,7 @@ Partial Class Form7
         'ToolStripTextBox6
         '
         Me.ToolStripTextBox6.BackColor = System.Drawing.Color.MistyRose
+        Me.ToolStripTextBox6.MaxLength = 2
         Me.ToolStripTextBox6.Name = "ToolStripTextBox6"
         Me.ToolStripTextBox6.Size = New System.Drawing.Size(20, 25)
         '

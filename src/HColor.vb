@@ -63,13 +63,13 @@ Module HColor
     ''' </summary>
     Public Sub DataCombert1()
 
-        Dim i As Byte '施行日文字検索スイッチ・改　制用
+        Dim i As Integer '施行日文字検索スイッチ・改　制用
         Dim FilePos As String '処理対象ファイルのパス
         Dim EditLoop As Byte '処理が完了した等、編集処理を行うかどうかのスイッチ
         Dim LoadLoop As Byte '既にカラー化が行われているかどうかのスイッチ
         Dim SearchControll As Byte
         Dim ComboTamp As String
-        Dim i2 As Byte
+        Dim i2 As Integer
         Dim Count As Integer 'カウンター 行を読み込むが、読み込む内容が見つからない場合に使用
         Dim Kaisei As String 'ファイル書き込み用-改正日
         Dim Kousin As System.Text.RegularExpressions.Match
@@ -95,7 +95,6 @@ Module HColor
         ' A line containing 最終改正…日 ends the scan with i = 1. The branches that set i = 2 (a 平成 or
         ' 昭和 date) or i = 3 (no date) need i = 0, so only the first line read can take them.
         Do While Not fileReader.EndOfStream
-            Count = 0
             Count = Count + 1 '空行カウント
             If Count = 200 Then
                 Exit Do
@@ -105,9 +104,10 @@ Module HColor
 
             If System.Text.RegularExpressions.Regex.IsMatch(FName1, "最終改正.+日", System.Text.RegularExpressions.RegexOptions.Multiline) Then
                 i = 1
-                ' Only a 平成 date is taken from this line. If none follows, Kousin has an empty
-                ' Value.
+                ' A 平成 date is taken from this line, else a 昭和 one. If none follows, Kousin has an
+                ' empty Value.
                 Kousin = System.Text.RegularExpressions.Regex.Match(FName1, "平成.+?日", System.Text.RegularExpressions.RegexOptions.Multiline)
+                If Not Kousin.Success Then Kousin = System.Text.RegularExpressions.Regex.Match(FName1, "昭和.+?日", System.Text.RegularExpressions.RegexOptions.Multiline)
                 Exit Do
             ElseIf System.Text.RegularExpressions.Regex.IsMatch(FName1, "平成", System.Text.RegularExpressions.RegexOptions.Multiline) And i = 0 Then
                 i = 2
@@ -127,6 +127,8 @@ Module HColor
         ' HouType 2 and 3 do not use the scan result for the name. Type 2 adds the date with a
         ' ★未施行法令 mark, and type 3 uses the ▲廃止法令 mark.
         If HouType = 2 Then
+            ' Without an era date on the first line, the last-amendment date (or none) is taken.
+            If Sekou Is Nothing Then Sekou = If(Kousin, System.Text.RegularExpressions.Match.Empty)
             LKaisei = Sekou.Value
             LKaisei = SekouDateToSuji(LKaisei)
             WFname = System.IO.Path.GetDirectoryName(FName) & "\" & HouritsuN & "(" & LKaisei & "★未施行法令)" & ".h"
@@ -209,7 +211,7 @@ Module HColor
             Form1.ToolStripProgressBar2.Value = 100
             Module1.SelLaw = System.IO.Path.GetFileNameWithoutExtension(WFname)
             Module1.TTabPage.Text = HoureiName
-            Dim CCount As Byte
+            Dim CCount As Integer
             PNewCombo = 1
             ' ComboBox2 lists only laws whose XML file already exists.
             ComboTamp = Module1.DataFolderPath & "houritsu\" & SelLaw & ".xml"
@@ -225,9 +227,8 @@ Module HColor
                 End If
             Else
 
-                ' The search starts at index 1, and when several items match, the last one is
-                ' selected.
-                For CCount = 1 To i - 1
+                ' When several items match, the last one is selected.
+                For CCount = 0 To i - 1
                     If Form1.ComboBox1.Items(CCount) = SelLaw Then
                         i2 = CCount
                         PNewCombo = 0
@@ -371,6 +372,8 @@ Module HColor
             End If
 
         Loop
+        ' Text still held at the end has no line to join and is written as it is.
+        If Hour <> "" Then fileWriter.WriteLine(Hour)
         fileReader.Close()            'こまめに閉じましょう。
         fileWriter.Close()
 
@@ -410,10 +413,9 @@ Module HColor
                         fileWriter.Write(XTemp)
                     End If
 
-                    ' No line break is written after the last character, so the next input line
-                    ' continues on the same output line.
                     Xi = Xi + 1
                 Loop
+                fileWriter.WriteLine()
 
             Else
                 fileWriter.WriteLine(Tamp)
@@ -964,12 +966,11 @@ Module HColor
                 '条頭の不要タグ削除処理
                 Tamp2 = System.Text.RegularExpressions.Regex.Replace(Tamp2, "^<pp[12345]></pp[12345]>", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 'テーブル部分不要タグ削除
-                Tamp2 = System.Text.RegularExpressions.Regex.Replace(Tamp2, "", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                Tamp2 = System.Text.RegularExpressions.Regex.Replace(Tamp2, "<TBODY>", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 Tamp2 = System.Text.RegularExpressions.Regex.Replace(Tamp2, "</TBODY>", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 Tamp2 = System.Text.RegularExpressions.Regex.Replace(Tamp2, "</TABLE>", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                ' Chapter, section and subsection headings are not written. The pattern allows one
-                ' character between 第 and 章, 節 or 款, so 第三章 is left out while 第十一章 is written.
-                If (System.Text.RegularExpressions.Regex.IsMatch(Tamp2, "^<pp2>第.[章節款]")) Then
+                ' Chapter, section and subsection headings, such as 第三章 and 第十一章, are not written.
+                If (System.Text.RegularExpressions.Regex.IsMatch(Tamp2, "^<pp2>第[一二三四五六七八九十百千]+[章節款]")) Then
                 Else
                     fileWriter.WriteLine(Tamp2)
                 End If

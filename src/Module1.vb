@@ -138,6 +138,10 @@ Module Module1
             Next
             Return KanKazu
         End If
+        ' A list such as 十、十一 is converted number by number, the separator as above.
+        For i = ileng To 1 Step -1
+            If InStr("、・", Mid(skan, i, 1)) > 0 Then Return conv2num(Left(skan, i - 1), i - 1, op) & Mid(",.", InStr("、・", Mid(skan, i, 1)), 1) & conv2num(Mid(skan, i + 1, ileng - i), ileng - i, op)
+        Next
 
         Dim keta2 As Integer
         Dim pos As Integer

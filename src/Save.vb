@@ -24,9 +24,11 @@ Public Class Save
     End Sub
 
     ''' <summary>
-    ''' Writes nothing; only the edit-mode labels are reset before closing.
+    ''' Writes nothing; edit mode is left as on saving before closing.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If EditEnable = 1 Then TWebBrowser.Navigate("javascript:document.body.contentEditable='false'; document.designMode='off'; void 0")
+        EditEnable = 0
         Form1.ToolStripButton31.Text = "編集モード"
         Form1.編集モードにするToolStripMenuItem.Text = "編集モード"
         Me.Close()

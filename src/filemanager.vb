@@ -207,9 +207,9 @@ Public Class filemanager
                 If (System.Text.RegularExpressions.Regex.IsMatch(sTitle, "[t|e|m|p|o]", System.Text.RegularExpressions.RegexOptions.IgnoreCase)) Then
 
                 Else
-                    ' KWord is used as a regular expression. An empty keyword matches every title,
-                    ' and an invalid pattern such as "(" throws ArgumentException.
-                    If (System.Text.RegularExpressions.Regex.IsMatch(sTitle, KWord, System.Text.RegularExpressions.RegexOptions.IgnoreCase)) Then
+                    ' KWord is matched as plain text, so "(" in a law's title can be typed. An empty
+                    ' keyword matches every title.
+                    If (System.Text.RegularExpressions.Regex.IsMatch(sTitle, System.Text.RegularExpressions.Regex.Escape(KWord), System.Text.RegularExpressions.RegexOptions.IgnoreCase)) Then
                         fInfo = New System.IO.FileInfo(strFileName)
                         strVal = ""
 
@@ -218,7 +218,7 @@ Public Class filemanager
 
                             Dim sAryTemp As String() = _
                               New String(3) _
-                              {(No + 1), sTitle, fInfo.CreationTime, strKekka}
+                              {(ListView1.Items.Count + 1), sTitle, fInfo.CreationTime, strKekka}
 
                             If HyoujiAll = 1 Then
 
@@ -230,14 +230,11 @@ Public Class filemanager
                             strKekka = "○"
                             Dim sAryTemp As String() = _
                                 New String(3) _
-                                {(No + 1), sTitle, fInfo.CreationTime, strKekka}
+                                {(ListView1.Items.Count + 1), sTitle, fInfo.CreationTime, strKekka}
 
                             ListView1.Items.Add(New System.Windows.Forms.ListViewItem(sAryTemp))
                         End If
 
-                        ' The counter also advances for hidden files that are not added. With
-                        ' visible, hidden, visible and hidden files suppressed, the rows are
-                        ' numbered 1 and 3.
                         No = No + 1
                     End If
 
@@ -585,8 +582,12 @@ Public Class filemanager
 
                 If System.IO.File.Exists(SelectedFile2) Then
                     ' Overwrites the working copy, so highlights and other edits stored in it are
-                    ' lost.
+                    ' lost. A hidden file can't be overwritten, so it is unhidden for the copy and
+                    ' keeps its attributes.
+                    Dim attr As System.IO.FileAttributes = System.IO.File.GetAttributes(SelectedFile)
+                    System.IO.File.SetAttributes(SelectedFile, attr And Not System.IO.FileAttributes.Hidden)
                     System.IO.File.Copy(SelectedFile2, SelectedFile, True)
+                    System.IO.File.SetAttributes(SelectedFile, attr)
                 Else
                     ' The loop goes on to the next law after this message.
                     MsgBox(SelectedFile2 & "はマスターファイルがないため初期化できません。", vbCritical, "条文調理師")

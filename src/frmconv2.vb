@@ -148,6 +148,8 @@ Public Class frmconv2
     ''' </summary>
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         Dim FileCount As Integer = 0
+        ' As in ListHtm, without the folder the list stays empty.
+        If Not Directory.Exists(frmconvm1.DataFPath & "\houritsu") Then Exit Sub
 
         ' Clearing also drops any selection, so changing the filter after picking laws loses them.
         ListBox1.Items.Clear()
@@ -354,7 +356,7 @@ Public Class frmconv2
             If KanaFlag = 1 Then
                 '以下かな
                 CheckStr = Regex.Replace(CheckStr, "<br>", vbCrLf, RegexOptions.IgnoreCase)
-                CheckStr = Regex.Replace(CheckStr, "[^\^]<div", vbCrLf & "<div", RegexOptions.IgnoreCase)
+                CheckStr = Regex.Replace(CheckStr, "([^\^])<div", "$1" & vbCrLf & "<div", RegexOptions.IgnoreCase)
                 CheckStr = Regex.Replace(CheckStr, "<DIV class=number>", "◆ ", RegexOptions.IgnoreCase)
                 CheckStr = Regex.Replace(CheckStr, "<DIV class=para1>", "  ", RegexOptions.IgnoreCase)
                 CheckStr = Regex.Replace(CheckStr, "<DIV class=para2>", "   ", RegexOptions.IgnoreCase)
@@ -407,7 +409,7 @@ Public Class frmconv2
         Dim StrTitleData As String = ""
         Dim StrTitle3Val1 As Integer = 0
         Dim StrTitle3Val2 As Integer = 0
-        Dim StrTitle3Val3 As Byte = 0
+        Dim StrTitle3Val3 As Integer = 0
         Dim Counter As Byte = 1
         Dim StrMokuji As New StringBuilder
         Dim StrMidashi As New StringBuilder
@@ -441,7 +443,7 @@ Public Class frmconv2
 
             ' The anchor digits hold the article number at positions 46-50, its branch at 51-53
             ' and sub-branch at 54-56. "00012", "003", "000" give 12, 3 and 0, shown below as
-            ' 第12条の3. StrTitle3Val3 is a Byte, so a sub-branch above 255 raises an overflow.
+            ' 第12条の3.
             StrTitle3Val1 = Val(Mid(SearchN, 46, 5))
             StrTitle3Val2 = Val(Mid(SearchN, 51, 3))
             StrTitle3Val3 = Val(Mid(SearchN, 54, 3))

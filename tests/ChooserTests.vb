@@ -95,6 +95,8 @@ Public Class ChooserTests
                Assert.Equal({"試験法"}, main.ComboBox1.Items.Cast(Of String)())
                Assert.Equal("試験法", SelLaw)
                Assert.Equal("試験法", SelHtmName)
+               ' A second click comes before the first has built the tree.
+               main.Button1.PerformClick()
                main.Button1.PerformClick()
                Assert.True(WaitFor(Function() main.TreeView1.Nodes.Count > 0 AndAlso main.WebBrowser1.ReadyState = WebBrowserReadyState.Complete))
                Assert.Equal("試験法", main.TabPage1.Text)

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports meldarix
 
 ''' <summary>Citation look-up from the clipboard (一寸見A / 一寸見B → Form10, Form19) and the law
@@ -9,6 +10,39 @@ Public Class CitationTests
         WaitFor(Function() f.WebBrowser1.Url IsNot Nothing)
         Return Uri.UnescapeDataString(f.WebBrowser1.Url.ToString())
     End Function
+
+    ''' <summary>An anchor with every part of a citation: article, の branches, paragraph and item.</summary>
+    Private Shared Function Anchor(article As Integer, branch As Integer, [sub] As Integer, paragraph As Integer, item As Integer) As String
+        Return "1" & New String("0"c, 45) & article.ToString("0000") & branch.ToString("000") & [sub].ToString("000") & paragraph.ToString("00000") & item.ToString("000000000") & New String("0"c, 9)
+    End Function
+
+    ''' <summary>Numerals with 千, an item cited without its paragraph after の branches, and full-width
+    ''' digits, through 一寸見A of the main window and of the keyword search window.</summary>
+    <Fact>
+    Public Sub CitationFormsGiveTheirAnchors()
+        UI(Sub()
+               Dim main = WithLaw("試験法")
+               Dim cases = {("第千百条", Anchor(1100, 0, 0, 0, 0)), ("第二千条", Anchor(2000, 0, 0, 0, 0)), ("第二条の二第一号", Anchor(2, 2, 0, 1, 1)),
+                            ("第二条の二の三第一号", Anchor(2, 2, 3, 1, 1)), ("第１０条", Anchor(10, 0, 0, 0, 0))}
+               For Each c In cases
+                   Clipboard.SetText(c.Item1)
+                   main.一寸見ToolStripMenuItem.PerformClick()
+                   Assert.True(WaitFor(Function() Shown(Forms().Form10).EndsWith("試験法.htm#" & c.Item2)), c.Item1)
+               Next
+               Dim temp = Path.Combine(Data, "houritsu", "HTMTemp.htm")
+               File.Copy(Path.Combine(Data, "houritsu", "試験法.htm"), temp)
+               Dim search = Forms().Form2
+               search.Show()
+               search.WebBrowser1.Navigate(temp)
+               WaitFor(Function() search.WebBrowser1.Url IsNot Nothing)
+               For Each c In cases.Concat({("第2条", Anchor(2, 0, 0, 0, 0))})
+                   Clipboard.SetText(c.Item1)
+                   search.一寸見AToolStripMenuItem.PerformClick()
+                   Assert.True(WaitFor(Function() Shown(Forms().Form10).EndsWith("HTMTemp.htm#" & c.Item2)), c.Item1)
+               Next
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
 
     <Fact>
     Public Sub CitationWithoutLawNameShowsTheOpenLaw()

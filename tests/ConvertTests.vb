@@ -70,6 +70,26 @@ Public Class ConvertTests
            End Sub)
     End Sub
 
+    ''' <summary>A line without an anchor holding digits where a sub-branch number would stand, and text
+    ''' in front of a div.</summary>
+    <Fact>
+    Public Sub OrdinaryLinesAndTextBeforeADivAreConverted()
+        UI(Sub()
+               Dim main = WithTwoLaws()
+               Dim sjis = Encoding.GetEncoding("Shift_JIS")
+               Dim law = Path.Combine(Data, "houritsu", "甲法.htm")
+               File.WriteAllText(law, File.ReadAllText(law, sjis).Replace("<br /><font", "<p>" & New String("-"c, 50) & "999</p>" & vbCrLf & "前文<DIV class=para1>本文</DIV>" & vbCrLf & "<br /><font"), sjis)
+               Dim output = Path.Combine(Data, "mobile")
+               Answer(Settings(output), Convert("甲法"), Press(DialogResult.Yes), Press(DialogResult.OK))
+               main.WindowsMobile変換ToolStripMenuItem.PerformClick()
+               Assert.Equal("変換終了", Messages.Last())
+               Dim folder = Path.Combine(output, "甲法")
+               Assert.Contains("書面", File.ReadAllText(Path.Combine(folder, "data1.html"), sjis))
+               Assert.Contains("前文" & vbCrLf & "  本文", File.ReadAllText(Path.Combine(folder, "甲法.txt"), Encoding.UTF8))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
     <Fact>
     Public Sub NothingIsConvertedWithNoLawChosenOrOnCancel()
         UI(Sub()
@@ -82,6 +102,14 @@ Public Class ConvertTests
                main.WindowsMobile変換ToolStripMenuItem.PerformClick()
                Assert.Equal("変換はキャンセルされました。", Messages.Last())
                Assert.False(Directory.Exists(output))
+               ' Without the houritsu folder the list stays empty, also when a filter is typed.
+               Directory.Delete(Path.Combine(Data, "houritsu"), True)
+               Answer(Settings(output), Sub(f)
+                                            DirectCast(f, frmconv2).TextBox1.Text = "甲"
+                                            Assert.Empty(ListItems(f))
+                                            f.Close()
+                                        End Sub)
+               main.WindowsMobile変換ToolStripMenuItem.PerformClick()
                Assert.Empty(Unexpected)
            End Sub)
     End Sub

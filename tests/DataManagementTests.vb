@@ -60,6 +60,19 @@ Public Class DataManagementTests
            End Sub)
     End Sub
 
+    ''' <summary>A law named, as HColor names it, with its date in brackets.</summary>
+    <Fact>
+    Public Sub RelatedLawsOfALawNamedWithItsDate()
+        UI(Sub()
+               Dim main = WithLaw("甲法(平成1年1月1日)")
+               main.ToolStripButton4.PerformClick()
+               Dim related = Forms().Form16
+               related.ToolStripComboBox1.SelectedItem = "甲法(平成1年1月1日)"
+               Assert.True(WaitFor(Function() related.WebBrowser1.Url IsNot Nothing AndAlso related.WebBrowser1.Url.ToString().EndsWith("TempRel.htm")))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
     ''' <summary>List, filters, the show-hidden box (a law whose name starts with "." is hidden on
     ''' Unix), reset from the master and delete with the master copies.</summary>
     <Fact>
@@ -78,6 +91,8 @@ Public Class DataManagementTests
                           Assert.Equal({".消費税法×", "所得税法○", "法人税法○"}, Rows(f))
                           f.TextBox1.Text = "人"
                           Assert.Equal({"法人税法○"}, Rows(f))
+                          f.TextBox1.Text = "("
+                          Assert.Empty(Rows(f))
                           f.RadioButton1.Checked = True
                           Assert.Equal("所得税", f.TextBox1.Text)
                           Assert.Equal({"所得税法○"}, Rows(f))

@@ -80,6 +80,31 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub SourceCopyWithNothingSelectedLeavesTheClipboard()
+        UI(Sub()
+               Dim main = WithLaw("甲法")
+               Clipboard.SetText("前")
+               main.選択部分のソース取得書式無ToolStripMenuItem.PerformClick()
+               Assert.Equal("前", Clipboard.GetText())
+           End Sub)
+    End Sub
+
+    ''' <summary>Not saving at the save prompt also leaves edit mode, so the next 編集モード turns it on.</summary>
+    <Fact>
+    Public Sub DiscardingEditsLeavesEditMode()
+        UI(Sub()
+               Dim main = WithLaw("甲法")
+               main.ToolStripButton31.PerformClick()
+               Answer(Sub(f) DirectCast(f, Save).Button2.PerformClick(), Press(DialogResult.Cancel))
+               main.Button5.PerformClick()
+               Assert.Equal("編集モード", main.ToolStripButton31.Text)
+               main.ToolStripButton31.PerformClick()
+               Assert.Equal("編集終了", main.ToolStripButton31.Text)
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PrintSelectionWritesPrintHtmlAndOpensThePreview()
         UI(Sub()
                Dim main = WithSelection("書面")

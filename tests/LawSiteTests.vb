@@ -52,12 +52,13 @@ Public Class LawSiteTests
     <InlineData("地域文書館設置法", "地域文書館設置法(平成12年11月20日)", "第5条の2 ")>
     <InlineData("公文書電子保存促進法", "公文書電子保存促進法(平成26年4月25日★未施行法令)", "第3条 ")>
     <InlineData("古文書修補助成法", "古文書修補助成法(▲廃止法令)", "第2条 ")>
+    <InlineData("記録媒体規格法", "記録媒体規格法(平成27年3月2日★未施行法令)", "第2条 ")>
     Public Sub SearchedLawIsColouredSavedAndShownWithItsTree(name As String, saved As String, article As String)
         UI(Sub()
                Dim main = StartMain()
                Colourize(main, name, Press(DialogResult.OK))
                Dim page = Path.Combine(Data, "houritsu", saved & ".htm")
-               Assert.True(File.Exists(Path.ChangeExtension(page, ".xml")))
+               Call New Xml.XmlDocument().Load(Path.ChangeExtension(page, ".xml"))
                Assert.True(File.Exists(Path.Combine(Data, "master\" & saved & ".htm")))
                Dim html = File.ReadAllText(page, Text.Encoding.GetEncoding("Shift_JIS"))
                Assert.Contains("<title>" & name & "</title>", html)
@@ -159,6 +160,21 @@ Public Class LawSiteTests
                main.Button2.PerformClick()
                Assert.Equal("図書館資料保全法(平成23年6月24日) のキーワード検索", Forms().Form2.Text)
                Assert.Contains("<Joubun title=""図書館資料保全法(", File.ReadAllText(Path.Combine(Data, "houritsu", "XMLTmp.xml"), Text.Encoding.GetEncoding("Shift_JIS")))
+               Assert.Empty(Unexpected)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ColouringALawAgainKeepsOneEntryInALongList()
+        UI(Sub()
+               Dim main = StartMain()
+               For i = 1 To 256
+                   main.ComboBox1.Items.Add("法" & i)
+               Next
+               Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
+               Colourize(main, "地域文書館設置法", Press(DialogResult.OK), Press(DialogResult.Yes))
+               Assert.Equal(257, main.ComboBox1.Items.Count)
+               Assert.Equal("地域文書館設置法(平成12年11月20日)", main.ComboBox1.Text)
                Assert.Empty(Unexpected)
            End Sub)
     End Sub

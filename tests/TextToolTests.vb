@@ -44,10 +44,10 @@ Public Class TextToolTests
                StartMain()
                Dim f = Forms().Form3
                f.Show()
-               Clipboard.SetText("第十二条 千二百円 一万二千円 一時所得")
+               Clipboard.SetText("第十二条 千二百円 一万二千円 一時所得 第三条の十、十一")
                f.ToolStripButton4.PerformClick()
                f.ToolStripButton7.PerformClick()
-               Assert.Equal("第12条 1,200円 1万2,000円 一時所得", Shown())
+               Assert.Equal("第12条 1,200円 1万2,000円 一時所得 第3条の10,11", Shown())
            End Sub)
     End Sub
 End Class
