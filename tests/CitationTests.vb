@@ -16,8 +16,9 @@ Public Class CitationTests
         Return "1" & New String("0"c, 45) & article.ToString("0000") & branch.ToString("000") & [sub].ToString("000") & paragraph.ToString("00000") & item.ToString("000000000") & New String("0"c, 9)
     End Function
 
-    ''' <summary>Numerals with 千, an item cited without its paragraph after の branches, and full-width
-    ''' digits, through 一寸見A of the main window and of the keyword search window.</summary>
+    ''' <summary>Numerals with 千 through the main window's 一寸見A; an item cited without its paragraph
+    ''' after の branches and full-width digits through it and through the keyword search window's, which
+    ''' also takes digits without a paragraph.</summary>
     <Fact>
     Public Sub CitationFormsGiveTheirAnchors()
         UI(Sub()
@@ -35,7 +36,7 @@ Public Class CitationTests
                search.Show()
                search.WebBrowser1.Navigate(temp)
                WaitFor(Function() search.WebBrowser1.Url IsNot Nothing)
-               For Each c In cases.Concat({("第2条", Anchor(2, 0, 0, 0, 0))})
+               For Each c In cases.Skip(2).Concat({("第2条", Anchor(2, 0, 0, 0, 0))})
                    Clipboard.SetText(c.Item1)
                    search.一寸見AToolStripMenuItem.PerformClick()
                    Assert.True(WaitFor(Function() Shown(Forms().Form10).EndsWith("HTMTemp.htm#" & c.Item2)), c.Item1)

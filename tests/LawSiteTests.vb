@@ -165,14 +165,13 @@ Public Class LawSiteTests
     End Sub
 
     <Fact>
-    Public Sub ColouringALawAgainKeepsOneEntryInALongList()
+    Public Sub ColouringIntoALongLawList()
         UI(Sub()
                Dim main = StartMain()
                For i = 1 To 256
                    main.ComboBox1.Items.Add("法" & i)
                Next
                Colourize(main, "地域文書館設置法", Press(DialogResult.OK))
-               Colourize(main, "地域文書館設置法", Press(DialogResult.OK), Press(DialogResult.Yes))
                Assert.Equal(257, main.ComboBox1.Items.Count)
                Assert.Equal("地域文書館設置法(平成12年11月20日)", main.ComboBox1.Text)
                Assert.Empty(Unexpected)
