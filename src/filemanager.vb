@@ -178,8 +178,6 @@ Public Class filemanager
         ' ListView を更新中に保持する
         ListView1.BeginUpdate()
 
-        Dim No As Integer = 0
-
         Dim sTitle As String
         Dim fInfo As System.IO.FileInfo
         Dim str_hantei As String
@@ -234,8 +232,6 @@ Public Class filemanager
 
                             ListView1.Items.Add(New System.Windows.Forms.ListViewItem(sAryTemp))
                         End If
-
-                        No = No + 1
                     End If
 
                 End If
