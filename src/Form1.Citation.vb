@@ -26,7 +26,7 @@ Partial Public Class Form1
         Dim LocalM As Byte
         Dim LocalMN As String
         Dim LocalGM As Byte
-        Dim Errflg As Byte = 0
+        Dim DigitCitation As Byte = 0
 
         CBData = ""
 
@@ -225,7 +225,7 @@ Partial Public Class Form1
         ElseIf Regex.IsMatch(CBDataN, "第[0-9０-９]+条") Then
             'アラビア数字で条文表記されている場合の処理
 
-            Errflg = 1
+            DigitCitation = 1
 
             ' Full-width digits are rewritten to ASCII so the captured numbers are plain digits
             ' before their lengths are counted.
@@ -316,7 +316,7 @@ Partial Public Class Form1
         End If
 
         'アラビア数字で条文表記がされていない場合の処理
-        If Errflg = 0 Then
+        If DigitCitation = 0 Then
 
             ' These conversions run only for kanji citations. Every part, including the "0"
             ' defaults, goes through Suji before the lengths are taken.

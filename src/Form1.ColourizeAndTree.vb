@@ -10,10 +10,10 @@ Partial Public Class Form1
     Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton14.Click
 
         Dim Ans, Param
-        ' Zoom levels run 0 to 4. The first call passes DBNull to read the current level into Ans,
-        ' and the second sets one step smaller only while Ans is above 0.
+        ' Zoom levels run IEScaleSize.Smallest to Largest. The first call passes DBNull to read the
+        ' current level into Ans, and the second sets one step smaller only while Ans is above Smallest.
         TWebBrowser.ActiveXInstance.ExecWB(OLECMDID.ZOOM, OLECMDEXECOPT.DONTPROMPTUSER, DBNull.Value, Ans)
-        If Ans > 0 Then TWebBrowser.ActiveXInstance.ExecWB(OLECMDID.ZOOM, OLECMDEXECOPT.DONTPROMPTUSER, Ans - 1, Param)
+        If Ans > IEScaleSize.Smallest Then TWebBrowser.ActiveXInstance.ExecWB(OLECMDID.ZOOM, OLECMDEXECOPT.DONTPROMPTUSER, Ans - 1, Param)
 
     End Sub
 
@@ -21,8 +21,8 @@ Partial Public Class Form1
 
         Dim Ans, Param
         TWebBrowser.ActiveXInstance.ExecWB(OLECMDID.ZOOM, OLECMDEXECOPT.DONTPROMPTUSER, DBNull.Value, Ans)
-        ' Steps the zoom up only while Ans is below the top level of 4.
-        If Ans < 4 Then TWebBrowser.ActiveXInstance.ExecWB(OLECMDID.ZOOM, OLECMDEXECOPT.DONTPROMPTUSER, Ans + 1, Param)
+        ' Steps the zoom up only while Ans is below the top level, IEScaleSize.Largest.
+        If Ans < IEScaleSize.Largest Then TWebBrowser.ActiveXInstance.ExecWB(OLECMDID.ZOOM, OLECMDEXECOPT.DONTPROMPTUSER, Ans + 1, Param)
 
     End Sub
 
@@ -59,8 +59,7 @@ Partial Public Class Form1
         F1Name = HoureiPath
         F2Name = DataFolderPath & "\houritsu\" & TWebBrowser.Name & "tree.txt"
         Dim F1Enc As Encoding = Encoding.GetEncoding("Shift-JIS")
-        Dim HouritsuPath As String = DataFolderPath & "\houritsu"
-        Dim TXTPath As String, F1 As New StreamReader(F1Name, F1Enc), Ftext As String = "", ItemText As StringBuilder = New StringBuilder, Mtch As Boolean
+        Dim F1 As New StreamReader(F1Name, F1Enc), Ftext As String = "", ItemText As StringBuilder = New StringBuilder, Mtch As Boolean
 
         Do
             Ftext = F1.ReadLine
@@ -297,10 +296,8 @@ Partial Public Class Form1
             Exit Sub
         End If
         If RegRec = 0 Then
-            Dim N As Integer = 0
-            Dim Dir As String
-            Dir = DataFolderPath & "\master"
-            Dim files() As String = System.IO.Directory.GetFiles(Dir)
+            Dim fileCount As Integer = 0
+            Dim files() As String = System.IO.Directory.GetFiles(DataFolderPath & "\master")
             Dim file As String
             Dim fname As String
 
@@ -308,27 +305,25 @@ Partial Public Class Form1
                 fname = System.IO.Path.GetFileName(file)
                 '条文ファイルのみをカウント
                 If fname.Contains(").htm") Then
-                    N = N + 1
+                    fileCount = fileCount + 1
                 End If
             Next
             ' Only file names containing ").htm" are counted. Exactly 10 files still passes; 11
             ' stops the process here.
-            If N > 10 Then
+            If fileCount > 10 Then
                 MsgBox("データファイル数が10を超えていますので" & vbCrLf & "カラー・データ化できません。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "フリー版の使用制限について")
                 Cursor = Cursors.Default
                 ToolStripButton18.Enabled = True
                 Exit Sub
             Else
-                MsgBox("現在のデータファイル数は" & N & " です。" & vbCrLf & "フリー版はデータファイル数が10になるまでカラー・データ化できます。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "フリー版の使用制限について")
+                MsgBox("現在のデータファイル数は" & fileCount & " です。" & vbCrLf & "フリー版はデータファイル数が10になるまでカラー・データ化できます。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "フリー版の使用制限について")
             End If
         End If
 
         ToolStripProgressBar2.Visible = True
 
         'データファイルの作成
-        Dim YN As Byte
-        YN = MsgBox("データ量の多い法令は数分時間がかかります。", MsgBoxStyle.OkCancel, "条文調理師")
-        If YN = MsgBoxResult.Cancel Then Cursor = Cursors.Default : ToolStripButton18.Enabled = True : Exit Sub
+        If MsgBox("データ量の多い法令は数分時間がかかります。", MsgBoxStyle.OkCancel, "条文調理師") = MsgBoxResult.Cancel Then Cursor = Cursors.Default : ToolStripButton18.Enabled = True : Exit Sub
 
         TTreeView.Nodes.Clear()
 
@@ -343,9 +338,9 @@ Partial Public Class Form1
 
         Call DataCombert1()
 
-        ' FEAns of 7 means the conversion was stopped. It is reset to 0 so the next run starts
-        ' clear.
-        If FEAns = 7 Then
+        ' FEAns of MsgBoxResult.No means the conversion was stopped. It is reset to 0 so the next
+        ' run starts clear.
+        If FEAns = MsgBoxResult.No Then
             FEAns = 0
             MsgBox("処理を中断しました。")
             ToolStripProgressBar2.Visible = False
@@ -384,7 +379,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub GetHtmlData()
-        Dim DATA1 As String, DATA2 As String, TmpName As String, F2 As StreamWriter, bt As Byte = 0
+        Dim DATA1 As String, DATA2 As String, TmpName As String, F2 As StreamWriter
 
         DATA1 = TWebBrowser.Document.Body.InnerHtml '一時データ
 

@@ -68,8 +68,7 @@ Partial Public Class Form1
         Loop
         ' Writing the text back leaves only a plain string on the clipboard, which is then pasted
         ' into the find box.
-        Dim s As String = Clipboard.GetText()
-        Clipboard.SetDataObject(s)
+        Clipboard.SetDataObject(Clipboard.GetText())
         If TWebBrowser.ReadyState = WebBrowserReadyState.Complete Then
             TWebBrowser.Focus()
             ' Ctrl+F opens the browser's find box. The DoEvents calls let it appear before Ctrl+V
@@ -108,23 +107,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView2.AfterSelect, TreeView3.AfterSelect, TreeView4.AfterSelect, TreeView5.AfterSelect, TreeView1.AfterSelect
-        Dim urlstr As String
-        Dim ID As Object = TabNo - 1
         Dim HID As String = TTreeView.SelectedNode.Tag
         ' The node's Tag is used as the anchor name inside the page of the same name as the tab.
-        urlstr = DataPath + TTabPage.Text + ".htm#" + HID
-        TWebBrowser.Navigate(urlstr)
-        HID = CStr(0)
+        TWebBrowser.Navigate(DataPath + TTabPage.Text + ".htm#" + HID)
     End Sub
 
     Private Sub ToolStrip3_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStrip3.DoubleClick
 
 
-        ' Style 1 + 64 is OK/Cancel with the information icon, so 1 means OK. The converted text
-        ' replaces the law file itself, and only a reset from the master brings the kanji numerals
-        ' back.
-        Dim Q As Byte = MsgBox("漢数字を算用数字に変換しますか。" + vbCrLf + "変換すると一寸見の機能が一部制限されます。", 1 + 64)
-        If Q = 1 Then
+        ' The converted text replaces the law file itself, and only a reset from the master brings
+        ' the kanji numerals back.
+        Dim Q As Byte = MsgBox("漢数字を算用数字に変換しますか。" + vbCrLf + "変換すると一寸見の機能が一部制限されます。", MsgBoxStyle.OkCancel + MsgBoxStyle.Information)
+        If Q = MsgBoxResult.Ok Then
             Dim sr As New System.IO.StreamReader(HoureiPath, System.Text.Encoding.GetEncoding("Shift-JIS"))
             Dim sw As New System.IO.StreamWriter(DataFolderPath + "houritsu\HTMTemp5.htm", False, System.Text.Encoding.GetEncoding("Shift-JIS"))
             ' Each line goes through KSChange by way of KanSanOut and KanSanIn. It is written to a
@@ -459,40 +453,39 @@ Partial Public Class Form1
         If SearchText = "" Then Return
         If Not (TWebBrowser.Document Is Nothing) Then
             ' HTMLの取得 
-            Dim W_HTMLDoc As HtmlDocument = TWebBrowser.Document
             ' DomDocument exposes the MSHTML document behind the managed wrapper. findText and
             ' createRange are only reachable through that interface.
-            Dim W_DOMDoc2 As mshtml.IHTMLDocument2 = TryCast(CType(W_HTMLDoc, Object).DomDocument, mshtml.IHTMLDocument2)
-            Dim ITextRange As mshtml.IHTMLTxtRange = CType(W_DOMDoc2.body, mshtml.IHTMLBodyElement).createTextRange()
+            Dim W_DOMDoc2 As mshtml.IHTMLDocument2 = TryCast(TWebBrowser.Document.DomDocument, mshtml.IHTMLDocument2)
+            Dim txtRange As mshtml.IHTMLTxtRange = CType(W_DOMDoc2.body, mshtml.IHTMLBodyElement).createTextRange()
             ' 選択範囲の取得 
-            ITextRange = TryCast(W_DOMDoc2.selection.createRange, mshtml.IHTMLTxtRange)
+            txtRange = TryCast(W_DOMDoc2.selection.createRange, mshtml.IHTMLTxtRange)
 
             Dim result As Boolean
             If ((Control.ModifierKeys And Keys.Shift) = Keys.Shift) Then
-                ITextRange.moveStart("textedit", -1)
-                If Not (ITextRange.text Is Nothing) Then
-                    ITextRange.moveEnd("character", -1)
+                txtRange.moveStart("textedit", -1)
+                If Not (txtRange.text Is Nothing) Then
+                    txtRange.moveEnd("character", -1)
                 Else
-                    ITextRange.moveEnd("textedit", 1)
+                    txtRange.moveEnd("textedit", 1)
                 End If
                 ' Shift held searches backwards. The start is pulled to the top of the document,
                 ' and the end is pulled back one character from the current hit so that hit is not
                 ' found again. findText with count -1 searches upwards, and flag 2 asks for
                 ' whole-word matches.
-                result = ITextRange.findText(SearchText, -1, &H2)
+                result = txtRange.findText(SearchText, -1, &H2)
             Else
                 ' Going forward, the start moves one character past the current hit so the same
                 ' match is skipped. The end is then stretched to the bottom of the document.
-                If Not (ITextRange.text Is Nothing) Then
-                    ITextRange.moveStart("character", 1)
+                If Not (txtRange.text Is Nothing) Then
+                    txtRange.moveStart("character", 1)
                 End If
-                ITextRange.moveEnd("textedit", 1)
-                result = ITextRange.findText(SearchText, 1, &H2)
+                txtRange.moveEnd("textedit", 1)
+                result = txtRange.findText(SearchText, 1, &H2)
             End If
 
             If result Then
-                ITextRange.scrollIntoView(True)
-                ITextRange.select()
+                txtRange.scrollIntoView(True)
+                txtRange.select()
             Else
 
                 MessageBox.Show("「" & SearchText & "」は見つかりませんでした。")
@@ -521,7 +514,7 @@ Partial Public Class Form1
             While filec.EndOfStream = False
                 temp = filec.ReadLine( _
                     ) '1行ずつ読み込む 
-                tempx = temp.Split(CChar(","))
+                tempx = temp.Split(","c)
 
                 ' The three arrays grow by one per line and stay the same length. BMCounter ends
                 ' as the number of entry lines.

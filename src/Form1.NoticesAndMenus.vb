@@ -424,32 +424,32 @@ Partial Public Class Form1
         Button6.PerformClick()
     End Sub
 
-    Private Sub TextBox7_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.DoubleClick
+    Private Sub TextBox1_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.DoubleClick
         TextBox1.SelectAll()
 
     End Sub
 
-    Private Sub TextBox7_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.GotFocus
+    Private Sub TextBox1_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.GotFocus
         TextBox1.SelectAll()
 
     End Sub
 
-    Private Sub TextBox8_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.DoubleClick
+    Private Sub TextBox2_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.DoubleClick
         TextBox2.SelectAll()
 
     End Sub
 
-    Private Sub TextBox8_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
+    Private Sub TextBox2_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus
         TextBox2.SelectAll()
 
     End Sub
 
-    Private Sub TextBox9_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.DoubleClick
+    Private Sub TextBox3_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.DoubleClick
         TextBox3.SelectAll()
 
     End Sub
 
-    Private Sub TextBox9_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.GotFocus
+    Private Sub TextBox3_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.GotFocus
         TextBox3.SelectAll()
 
     End Sub
@@ -472,7 +472,6 @@ Partial Public Class Form1
             InW = StRead.ReadLine
 
             If Seiki = 1 Then
-                Dim EXPW As String = SearchWord
                 DstInW = Regex.Replace(InW, "(.*)(" & SearchWord & ")(.*$)", "$1<span class=""sw1"">★($2)★</span>$3", RegexOptions.IgnoreCase)
 
             Else
@@ -534,24 +533,18 @@ Partial Public Class Form1
 
         xsl = ""
 
-        Dim Kensaku As Integer = 0
-
         ' If KW1 is empty the stylesheet is still written but has no apply-templates line, so the
         ' result page shows only the heading.
         If KW1 = "" Then
             MsgBox("検索キーワードを入れてください。")
         Else
-            Kensaku = Kensaku + 1
-
             If KW2 = "" Then
                 xsl = "<xsl:apply-templates select=""Joubun/Jou/Honbun[contains(.,'" & KW1 & "')]"" />"
             Else
-                Kensaku = Kensaku + 1
                 If KW3 = "" Then
                     xsl = "<xsl:apply-templates select=""Joubun/Jou/Honbun[contains(.,'" & KW1 & "') and contains(.,'" & KW2 & "')]"" />"
 
                 Else
-                    Kensaku = Kensaku + 1
                     xsl = "<xsl:apply-templates select=""Joubun/Jou/Honbun[contains(.,'" & KW1 & "') and contains(.,'" & KW2 & "')and contains(.,'" & KW3 & "')]"" />"
                 End If
 
@@ -800,9 +793,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ContextMenuStrip2_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip2.Opening
-
-        Dim MinX As Byte
-        MinX = Me.WindowState
 
         ' Hides the item for the current window state, so only the other two states are offered.
         If Me.WindowState = FormWindowState.Normal Then

@@ -21,9 +21,8 @@ Partial Public Class Form1
     Private Property IsInternetConnected As Boolean
 
     Private Sub Convert4to5()
-        Dim fn, npath, fnp, sw As String         'ファイル名
+        Dim fn, fnp, ext As String         'ファイル名
         Dim attributes As FileAttributes
-        Dim sw2 As Integer = 0
         Dim F As Boolean
         '-----------------------------------------------------------------------
         'sourceフォルダの存在を確認。
@@ -35,9 +34,8 @@ Partial Public Class Form1
                 'ファイルをコピーし、隠しにする
                 fnp = paths(cnt)
                 fn = Path.GetFileNameWithoutExtension(fnp)
-                sw = Path.GetExtension(fnp)
-                npath = DataFolderPath + "\souko\" + fn + ".htm"
-                If sw = ".htm" Then
+                ext = Path.GetExtension(fnp)
+                If ext = ".htm" Then
                     ' The pattern is one character class, so a name holding any of t, e, m, p, o
                     ' or a vertical bar, in either case, is skipped; "top" is never copied, nor is
                     ' any other name with one of these letters.
@@ -53,7 +51,7 @@ Partial Public Class Form1
                 Else
                 End If
                 ' F takes the result of the comparison, True only for an .xml extension.
-                F = sw = ".xml"
+                F = ext = ".xml"
                 If F = True Then
                     F = System.Text.RegularExpressions.Regex.IsMatch(fn, "[t|e|m|p|o]", RegexOptions.IgnoreCase)
                     If F = True Then
@@ -73,8 +71,8 @@ Partial Public Class Form1
         For cnt As Integer = 0 To paths2.Length - 1
             fnp = paths2(cnt)
             fn = Path.GetFileNameWithoutExtension(fnp)
-            sw = Path.GetExtension(fnp)
-            If sw = ".htm" Then
+            ext = Path.GetExtension(fnp)
+            If ext = ".htm" Then
                 F = System.Text.RegularExpressions.Regex.IsMatch(fn, "[t|e|m|p|o]", RegexOptions.IgnoreCase)
                 If F = True Then
                 Else
@@ -140,8 +138,7 @@ Partial Public Class Form1
         '-----------------------------------------------------------------------
         'データーフォルダ
         '-----------------------------------------------------------------------
-        Dim Dpath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\条文調理師データ"
-        DataFolderPath = Dpath
+        DataFolderPath = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\条文調理師データ"
         ExePath = CDirectory
 
         o = GetSetting("chouri", "reg", "cd", "")
@@ -217,7 +214,7 @@ Partial Public Class Form1
     Private Sub XslSet()
 
         Dim SearchSet, file, KW5 As String
-        Dim Login_Encoding As System.Text.Encoding
+        Dim sjisEncoding As System.Text.Encoding
         Dim sw As IO.StreamWriter
         Dim t, t1, t2, t3, ka As String
         Dim t4 As String
@@ -231,7 +228,7 @@ Partial Public Class Form1
 
         ' Must match the Shift_JIS encoding declared in the XML header and in xsl:output, or the
         ' stylesheet will not be read correctly.
-        Login_Encoding = System.Text.Encoding.GetEncoding("Shift-JIS")
+        sjisEncoding = System.Text.Encoding.GetEncoding("Shift-JIS")
 
         KW1 = TextBox1.Text
         KW2 = TextBox2.Text
@@ -320,7 +317,7 @@ Partial Public Class Form1
         t8 = "</xsl:stylesheet>"
 
         ' 書き込むファイルが既に存在している場合は、上書きする
-        sw = New IO.StreamWriter(file, False, Login_Encoding)
+        sw = New IO.StreamWriter(file, False, sjisEncoding)
 
         sw.WriteLine(t)
         sw.WriteLine(t1)

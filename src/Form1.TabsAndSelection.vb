@@ -4,7 +4,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-#Region "TEST"
+#Region "ExecWB"
     Private Enum IEScaleSize As Integer
         Smallest = 0
         Small = 1
@@ -42,7 +42,6 @@ Partial Public Class Form1
         ' With nothing selected the range is collapsed and htmlText is empty, so an empty fragment
         ' is copied.
         pTxtRange = pSel.createRange()
-        Dim t1 As String
         ' This header is repeated word for word in the print handler. A style change must be made
         ' in both places.
         Dim HeaderL As String = "<html><head><LINK rel=""stylesheet"" href=""css/style1.css"" type=""text/css"" /><style type=""text/css"">" & _
@@ -123,29 +122,11 @@ vbTab & "MARGIN-LEFT: 11em; TEXT-INDENT: -1em}" & _
 ".para10 {" & _
 vbTab & "MARGIN-LEFT: 12em; TEXT-INDENT: -1em}" & _
 "</style></head><body>"
-        t1 = HeaderL
 
-        Dim footer As String = "</body></html>"
-
-        Dim HeaderL2 As String = "<html><head><!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.0 Transitional//EN""><LINK rel=""stylesheet"" href=""css/style1.css"" type=""text/css"" /><style type=""text/css"">" & _
-"div.item { MARGIN-LEFT: 1em; TEXT-INDENT: -1em;}" & _
-"div.number { MARGIN-LEFT: 2em; TEXT-INDENT: -1em}" & _
-"div.para1 { MARGIN-LEFT: 3em; TEXT-INDENT: -1em;}" & _
-"div.para2 {" & _
-vbTab & "MARGIN-LEFT: 4em; TEXT-INDENT: -1em}" & _
-"div.para3 {" & _
-vbTab & "MARGIN-LEFT: 5em; TEXT-INDENT: -1em}" & _
-"div.para4 {" & _
-vbTab & "MARGIN-LEFT: 6em; TEXT-INDENT: -1em}" & _
-"div.para5 {" & _
-vbTab & "MARGIN-LEFT: 7em; TEXT-INDENT: -3em}" & _
-"div.para6 {" & _
-vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
-"</style><title></title></head><body>"
         ' Only HeaderL and the closing tags wrap the selection. The inline style block carries the
         ' formatting. The relative stylesheet link only resolves where a css folder sits beside
         ' the pasted file.
-        Clipboard.SetText(t1 & pTxtRange.htmlText & "</body></html>")
+        Clipboard.SetText(HeaderL & pTxtRange.htmlText & "</body></html>")
 
     End Sub
 
@@ -228,10 +209,8 @@ vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
         HoureiPath = TabHouPath(TabNo - 1)
         HoureiName = System.IO.Path.GetFileNameWithoutExtension(HoureiPath)
 
-        Dim a As String
-        a = TTabPage.Text
         ' A tab with empty text triggers Button5's click handler.
-        If a = "" Then
+        If TTabPage.Text = "" Then
             Button5.PerformClick()
         End If
     End Sub
@@ -332,7 +311,6 @@ vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
         pTxtRange = pSel.createRange()
 
         Dim t0 As String
-        Dim t1 As String
         ' The tab text becomes the heading of the printed page.
         t0 = "<h2>" + TTabPage.Text + "</h2>"
         Dim HeaderL As String = "<html><head><LINK rel=""stylesheet"" href=""css/style1.css"" type=""text/css"" /><style type=""text/css"">" & _
@@ -413,26 +391,9 @@ vbTab & "MARGIN-LEFT: 11em; TEXT-INDENT: -1em}" & _
 ".para10 {" & _
 vbTab & "MARGIN-LEFT: 12em; TEXT-INDENT: -1em}" & _
 "</style></head><body>"
-        t1 = HeaderL
-        Dim footer As String = "</body></html>"
 
-        Dim HeaderL2 As String = "<html><head><!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.0 Transitional//EN""><LINK rel=""stylesheet"" href=""css/style1.css"" type=""text/css"" /><style type=""text/css"">" & _
-"div.item { MARGIN-LEFT: 1em; TEXT-INDENT: -1em;}" & _
-"div.number { MARGIN-LEFT: 2em; TEXT-INDENT: -1em}" & _
-"div.para1 { MARGIN-LEFT: 3em; TEXT-INDENT: -1em;}" & _
-"div.para2 {" & _
-vbTab & "MARGIN-LEFT: 4em; TEXT-INDENT: -1em}" & _
-"div.para3 {" & _
-vbTab & "MARGIN-LEFT: 5em; TEXT-INDENT: -1em}" & _
-"div.para4 {" & _
-vbTab & "MARGIN-LEFT: 6em; TEXT-INDENT: -1em}" & _
-"div.para5 {" & _
-vbTab & "MARGIN-LEFT: 7em; TEXT-INDENT: -3em}" & _
-"div.para6 {" & _
-vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
-"</style><title></title></head><body>"
         ' The print path also replaces whatever the user had on the clipboard.
-        Clipboard.SetText(t1 & t0 & pTxtRange.htmlText & "</body></html>")
+        Clipboard.SetText(HeaderL & t0 & pTxtRange.htmlText & "</body></html>")
 
         ' DataFolderPath is joined without a separator, so it must already end with one. The
         ' relative css/style1.css link in print.html then resolves inside the data folder.
@@ -473,7 +434,7 @@ vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
         b.SetAttribute("href", "css/style-x.css")
     End Sub
 
-    Private Sub x1() Handles 括弧内カッコの非表示ToolStripMenuItem.Click
+    Private Sub 括弧内カッコの非表示ToolStripMenuItem_Click() Handles 括弧内カッコの非表示ToolStripMenuItem.Click
         Dim pDoc2 As mshtml.IHTMLDocument2
         pDoc2 = TWebBrowser.Document.DomDocument
         Dim b As mshtml.IHTMLElement2
@@ -484,7 +445,7 @@ vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
         b.SetAttribute("href", "css/style-x1.css")
     End Sub
 
-    Private Sub x2() Handles 括弧内非表示ToolStripMenuItem.Click
+    Private Sub 括弧内非表示ToolStripMenuItem_Click() Handles 括弧内非表示ToolStripMenuItem.Click
         Dim pDoc2 As mshtml.IHTMLDocument2
         pDoc2 = TWebBrowser.Document.DomDocument
         Dim b As mshtml.IHTMLElement2
@@ -495,7 +456,7 @@ vbTab & "MARGIN-LEFT: 8em; TEXT-INDENT: -1em}" & _
         b.SetAttribute("href", "css/style-x2.css")
     End Sub
 
-    Private Sub x0() Handles 全て表示ToolStripMenuItem.Click
+    Private Sub 全て表示ToolStripMenuItem_Click() Handles 全て表示ToolStripMenuItem.Click
         Dim pDoc2 As mshtml.IHTMLDocument2
         pDoc2 = TWebBrowser.Document.DomDocument
         Dim b As mshtml.IHTMLElement2

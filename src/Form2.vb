@@ -35,8 +35,8 @@ Public Class Form2
         Dim cbData As String
         Dim cbData1, cbData2, cbData3, cbData4, cbData5, cbData6 As String
         Dim cbLen1, cbLen2, cbLen3, cbLen4, cbLen5, cbLen6 As Byte
-        Dim CBDaE As Byte
-        CBDaE = 0
+        Dim DigitCitation As Byte
+        DigitCitation = 0
         ' On a page whose URL lacks "temp" in any letter case, the method returns without a
         ' message.
         If System.Text.RegularExpressions.Regex.IsMatch(WebBrowser1.Url.ToString, "temp", System.Text.RegularExpressions.RegexOptions.IgnoreCase) = False Then
@@ -199,7 +199,7 @@ Public Class Form2
             ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第([一二三四五六七八九十百千]+)条.*") Then
                 cbData1 = System.Text.RegularExpressions.Regex.Replace(cbData, "第([一二三四五六七八九十百千]+)条.*", "$1")
             ElseIf System.Text.RegularExpressions.Regex.IsMatch(cbData, "第[0-9０-９]+条") Then
-                CBDaE = 1
+                DigitCitation = 1
                 cbData = Replace(cbData, "１", "1")
                 cbData = Replace(cbData, "２", "2")
                 cbData = Replace(cbData, "３", "3")
@@ -274,7 +274,7 @@ Public Class Form2
             End If
             ' Suji returns the number 0 for an empty slot, so on the kanji path every empty field
             ' becomes "0". On the digit path empty fields stay "". Both pad to all zeros below.
-            If CBDaE = 0 Then
+            If DigitCitation = 0 Then
                 cbData1 = Suji(cbData1)
                 cbData2 = Suji(cbData2)
                 cbData3 = Suji(cbData3)
