@@ -167,9 +167,9 @@ Module HColor
                 "上書きしてよろしいですか。", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "確認")
         End If
 
-        ' 7 is MsgBoxResult.No, and it abandons the conversion. FEAns stays 0 when no master
-        ' exists and is 6 on Yes, and both go on.
-        If FEAns = 7 Then
+        ' MsgBoxResult.No abandons the conversion. FEAns stays 0 when no master exists and is
+        ' MsgBoxResult.Yes on Yes, and both go on.
+        If FEAns = MsgBoxResult.No Then
             System.IO.File.Delete(WFname)
         Else
 
@@ -288,19 +288,19 @@ Module HColor
 
         Dim fileReader As System.IO.StreamReader
         Dim fileWriter As System.IO.StreamWriter
-        Dim i11 As Integer
+        Dim LineNo As Integer
         fileReader = New System.IO.StreamReader(F2Name, System.Text.Encoding.GetEncoding("Shift-JIS"))
         fileWriter = New System.IO.StreamWriter(WFname, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
-        i11 = 0
+        LineNo = 0
         Do While Not fileReader.EndOfStream
             Dim Kumiai As String = ""
             Dim BTamp As String = ""
             Kumiai = fileReader.ReadLine()
-            i11 = i11 + 1
-            If i11 = 4 Then
+            LineNo = LineNo + 1
+            If LineNo = 4 Then
                 BTamp = BTamp & vbCrLf & Kumiai
                 fileWriter.WriteLine(BTamp)
-            ElseIf i11 < 32 Then
+            ElseIf LineNo < 32 Then
                 BTamp = BTamp & Kumiai   'CSS該当行読み込み
                 fileWriter.WriteLine(BTamp)
             Else
@@ -333,7 +333,7 @@ Module HColor
         Dim fileWriter As System.IO.StreamWriter
         Dim Kumiai As String = ""
         Dim BTamp As String = ""
-        Dim Hour As String = ""
+        Dim HeldText As String = ""
         Dim html As String = ""
         Dim i2Count As Integer = 0
         fileReader = New System.IO.StreamReader(WFname, System.Text.Encoding.GetEncoding("Shift-JIS"))
@@ -347,12 +347,12 @@ Module HColor
             ' line, so "abc " then "def" gives "abc def". Empty lines between them do not end the
             ' joining.
             If System.Text.RegularExpressions.Regex.IsMatch(Kumiai, " $") Then
-                Hour = Hour & Kumiai
+                HeldText = HeldText & Kumiai
             ElseIf Kumiai = "" Then
 
             Else
-                BTamp = BTamp & Hour & Kumiai
-                Hour = ""
+                BTamp = BTamp & HeldText & Kumiai
+                HeldText = ""
                 If i2Count > 0 Then
                     BTamp = System.Text.RegularExpressions.Regex.Replace(BTamp, "http://law.e-gov.go.jp/htmldata/.+?html", "./HTMTemp.htm", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     BTamp = System.Text.RegularExpressions.Regex.Replace(BTamp, "/image", "./image", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
@@ -373,7 +373,7 @@ Module HColor
 
         Loop
         ' Text still held at the end has no line to join and is written as it is.
-        If Hour <> "" Then fileWriter.WriteLine(Hour)
+        If HeldText <> "" Then fileWriter.WriteLine(HeldText)
         fileReader.Close()            'こまめに閉じましょう。
         fileWriter.Close()
 
@@ -440,24 +440,10 @@ Module HColor
         Dim HTML As String
         Dim XCount As Integer
         Dim ICount As Integer
-        Dim SQ1812 As Integer
-        Dim SQ1812_1 As Integer
+        Dim ParenInQuoteCount As Integer
         Dim QuoteCount As Integer
         Dim SCount As Integer
         Dim KumiaiX As String
-        Dim x1 As String
-        Dim x2 As String
-        Dim x3 As String
-        Dim x4 As String
-        Dim IAchi As String
-        Dim YAchi2 As String
-        Dim YAchi3 As String
-        Dim YAchi4 As String
-        Dim YAchi5 As String
-        Dim YAchi6 As String
-        Dim YAchi7 As String
-        Dim YAchi8 As String
-        Dim YAchi9 As String
         Dim RikeichiTitle As String
         Dim CSSFile As String
 
@@ -476,27 +462,18 @@ Module HColor
 
             CCount = 0
             QuoteCount = 0
-            SQ1812 = 0
-            SQ1812_1 = 0
+            ParenInQuoteCount = 0
             DCount = 0
             XCount = 0
             ICount = 0
             SCount = 0
-            x1 = ""
-            x2 = ""
-            x3 = ""
-            x4 = ""
             BTamp = ""
             Dim Kumiai As String = ""
             Dim BTamp1 As String = ""
             Dim HTML1 As New System.Text.StringBuilder
             Kumiai = fileReader.ReadLine()   'CSS該当行読み込み
             Dim X As Integer
-            Dim BSaki As Integer
-            BSaki = Kumiai.Length
-            X = BSaki - 1
-            Dim FLA1111 As Boolean
-            Dim MyInt As Integer
+            X = Kumiai.Length - 1
 
             '1文字ずつ処理
             For i As Integer = 0 To X
@@ -506,19 +483,18 @@ Module HColor
                 ' deeper one gets t3. Example: （甲（乙）丙） becomes <span t1>（甲<span
                 ' t2>（乙）</span>丙）</span>.
                 If KumiaiX = "（" Then
-                    ' SQ1812 counts every （ opened while a quote is open. At the next 」, that many
-                    ' extra </span> are written and the count is reset, while CCount is left
-                    ' unchanged.
+                    ' ParenInQuoteCount counts every （ opened while a quote is open. At the next 」,
+                    ' that many extra </span> are written and the count is reset, while CCount is
+                    ' left unchanged.
                     If QuoteCount > 0 Then
-                        SQ1812 = SQ1812 + 1
+                        ParenInQuoteCount = ParenInQuoteCount + 1
                     End If
                     CCount = CCount + 1
-                    MyInt = CCount
-                    If MyInt = 1 Then
+                    If CCount = 1 Then
                         HTML1.Append("<span class=""t1"">" & KumiaiX)
-                    ElseIf MyInt = 2 Then
+                    ElseIf CCount = 2 Then
                         HTML1.Append("<span class=""t2"">" & KumiaiX)
-                    ElseIf MyInt > 2 Then
+                    ElseIf CCount > 2 Then
                         HTML1.Append("<span class=""t3"">" & KumiaiX)
                     End If
                 ElseIf KumiaiX = "）" Then
@@ -530,11 +506,11 @@ Module HColor
                 ElseIf KumiaiX = "」" Then
                     HTML1.Append(KumiaiX & "</span>")
                     QuoteCount = QuoteCount - 1
-                    If SQ1812 > 0 Then
-                        For i5 As Integer = 1 To SQ1812
+                    If ParenInQuoteCount > 0 Then
+                        For i5 As Integer = 1 To ParenInQuoteCount
                             HTML1.Append("</span>")
                         Next i5
-                        SQ1812 = 0
+                        ParenInQuoteCount = 0
                     End If
 
                 Else
@@ -580,23 +556,23 @@ Module HColor
                 ' The name is cut at fixed positions: 5 characters from index 45, 3 from 50, 3
                 ' from 53 and 4 from 57. A shorter name, or a non-digit at these places, throws.
                 ' Example: 00012, 002, 000 and 0003 give 第12条の2第3項.
-                Dim JoNumStr As Integer = STemp.Substring(45, 5)
-                Dim YouNumStr2 As Integer = STemp.Substring(50, 3)
-                Dim YouNumStr3 As Integer = STemp.Substring(53, 3)
+                Dim JoNum As Integer = STemp.Substring(45, 5)
+                Dim YouNum2 As Integer = STemp.Substring(50, 3)
+                Dim YouNum3 As Integer = STemp.Substring(53, 3)
 
                 '項に関するタイトル情報
-                Dim KouNumStr As Integer = STemp.Substring(57, 4)
+                Dim KouNum As Integer = STemp.Substring(57, 4)
                 Dim RikeichiTitle1 As String
                 ' Zero parts are left out. For example, both branch numbers at 0 give just 第12条.
-                If YouNumStr3 > 0 Then
-                    RikeichiTitle1 = "第" & JoNumStr & "条の" & YouNumStr2 & "の" & YouNumStr3
-                ElseIf YouNumStr2 > 0 Then
-                    RikeichiTitle1 = "第" & JoNumStr & "条の" & YouNumStr2
+                If YouNum3 > 0 Then
+                    RikeichiTitle1 = "第" & JoNum & "条の" & YouNum2 & "の" & YouNum3
+                ElseIf YouNum2 > 0 Then
+                    RikeichiTitle1 = "第" & JoNum & "条の" & YouNum2
                 Else
-                    RikeichiTitle1 = "第" & JoNumStr & "条"
+                    RikeichiTitle1 = "第" & JoNum & "条"
                 End If
-                If KouNumStr > 0 Then
-                    RikeichiTitle1 = RikeichiTitle1 & "第" & KouNumStr & "項"
+                If KouNum > 0 Then
+                    RikeichiTitle1 = RikeichiTitle1 & "第" & KouNum & "項"
                 End If
 
                 BTamp = System.Text.RegularExpressions.Regex.Replace(BTamp, "<DIV class=item", "<DIV class=item title=""" & RikeichiTitle1 & """", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
@@ -687,7 +663,7 @@ Module HColor
 
         Dim fileReader As System.IO.StreamReader
         Dim fileWriter As System.IO.StreamWriter
-        fileReader = New System.IO.StreamReader(FName & "", System.Text.Encoding.GetEncoding("Shift-JIS"))
+        fileReader = New System.IO.StreamReader(FName, System.Text.Encoding.GetEncoding("Shift-JIS"))
         fileWriter = New System.IO.StreamWriter(BasePath & "\temp.xml", False, System.Text.Encoding.GetEncoding("Shift-JIS")) 'text形式ファイル
 
         Dim Tamp As String = Nothing

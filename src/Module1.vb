@@ -56,7 +56,7 @@ Module Module1
     Sub KSChange()
         Dim KanSan As String = KanSanOut
         Dim M, Kan, Left2 As Object
-        Dim Name, work As String
+        Dim Name As String
         M = CreateObject("VBScript.RegExp")
         ' With Global off, Execute and Replace act only on the first match, so each loop turn
         ' converts one occurrence; a loop ends because the digits written back no longer match its
@@ -69,8 +69,7 @@ Module Module1
             Left2 = Kan(0).Length - 2
             ' The match minus its two leading characters: 条の二十 gives 二十, then 条の20.
             Name = conv2num(Mid(Kan(0).Value, 3, Left2), Left2, 0)
-            work = Mid(Kan(0).Value, 1, 2)
-            Name = work & Name
+            Name = Mid(Kan(0).Value, 1, 2) & Name
             KanSan = M.Replace(KanSan, Name)
         Loop
 
@@ -82,8 +81,7 @@ Module Module1
             ' 0 keeps thousands commas out of article numbers.
             Left2 = Kan(0).Length - 2
             Name = conv2num(Mid(Kan(0).Value, 2, Left2), Left2, 0)
-            work = Mid(Kan(0).Value, Left2 + 2, 1)
-            Name = "第" & Name & work
+            Name = "第" & Name & Mid(Kan(0).Value, Left2 + 2, 1)
             KanSan = M.Replace(KanSan, Name)
         Loop
 
@@ -94,8 +92,7 @@ Module Module1
             Left2 = Kan(0).Length - 1
             ' op 1 adds a thousands comma, so 千二百円 becomes 1,200円.
             Name = conv2num(Left(Kan(0).Value, Left2), Left2, 1)
-            work = Mid(Kan(0).Value, Left2 + 1, 1)
-            Name = Name & work
+            Name = Name & Mid(Kan(0).Value, Left2 + 1, 1)
             KanSan = M.Replace(KanSan, Name)
         Loop
 
@@ -105,8 +102,7 @@ Module Module1
             If Kan.Count = 0 Then Exit Do
             Left2 = Kan(0).Length - 1
             Name = conv2num(Left(Kan(0).Value, Left2), Left2, 1)
-            work = Mid(Kan(0).Value, Left2 + 1, 1)
-            Name = Name & work
+            Name = Name & Mid(Kan(0).Value, Left2 + 1, 1)
             KanSan = M.Replace(KanSan, Name)
         Loop
         M = Nothing
@@ -190,29 +186,29 @@ Module Module1
 
     Sub OverWrite(ByVal HtmlBody As String, ByVal Title As String)
         Dim header As String = "<html><head><LINK rel=""stylesheet"" href=""css/style1.css"" type=""text/css"" /><title>"
-        Dim footer As String = Title & "</title></head><body>"
-        Dim result As System.IO.StreamWriter
-        ' False overwrites any existing file; the title is split between header and footer.
-        result = New IO.StreamWriter(HoureiPath, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
-        result.Write(header)
-        result.WriteLine(footer)
-        result.WriteLine(HtmlBody)
-        result.WriteLine("</body></html>")
-        result.Close()
+        Dim headerEnd As String = Title & "</title></head><body>"
+        Dim writer As System.IO.StreamWriter
+        ' False overwrites any existing file; the title is split between header and headerEnd.
+        writer = New IO.StreamWriter(HoureiPath, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        writer.Write(header)
+        writer.WriteLine(headerEnd)
+        writer.WriteLine(HtmlBody)
+        writer.WriteLine("</body></html>")
+        writer.Close()
     End Sub
 
     Sub NewWrite(ByVal HtmlBody As String, ByVal Title As String)
         Dim header As String = "<html><head><LINK rel=""stylesheet"" href=""css/style1.css"" type=""text/css"" /><title>"
-        Dim footer As String = "φ" & Title & "</title></head><body>これは別名で保存された法令です。"
-        Dim result As System.IO.StreamWriter
+        Dim headerEnd As String = "φ" & Title & "</title></head><body>これは別名で保存された法令です。"
+        Dim writer As System.IO.StreamWriter
         ' The φ prefix on both file name and title marks the copy saved under another name; an
         ' existing copy of that name is overwritten.
-        result = New IO.StreamWriter(DataFolderPath & "\houritsu\φ" & HoureiName & ".htm", False, System.Text.Encoding.GetEncoding("Shift-JIS"))
-        result.Write(header)
-        result.WriteLine(footer)
-        result.WriteLine(HtmlBody)
-        result.WriteLine("</body></html>")
-        result.Close()
+        writer = New IO.StreamWriter(DataFolderPath & "\houritsu\φ" & HoureiName & ".htm", False, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        writer.Write(header)
+        writer.WriteLine(headerEnd)
+        writer.WriteLine(HtmlBody)
+        writer.WriteLine("</body></html>")
+        writer.Close()
     End Sub
 
     ''' <summary>
