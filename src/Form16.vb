@@ -14,22 +14,18 @@ Public Class Form16
         Dim X0 As Integer = Form1.Location.X
         Dim y0 As Integer = Form1.Location.Y
         Dim X As Integer
-        Dim Y As Integer
         ' The window is a quarter of the main window's client width, but never under 730. For
         ' example, a width of 1600 gives 400, which is raised to 730.
         Dim Width As Integer = Int(w * 0.25)
         If Width < 730 Then
             Width = 730
         End If
-        Dim Height As Integer = H
         ' Right-aligns the window with the main window, then shifts it 8 pixels right and down.
         X = X0 + W - Width
-        Y = y0
-        Me.SetBounds(X + 8, Y + 8, Width, Height)
+        Me.SetBounds(X + 8, y0 + 8, Width, H)
 
         Dim fn As String = TWebBrowser.DocumentTitle
         Dim name As String = ""
-        Dim name2 As String = ""
         Dim inFName As String = ""
         Dim ext As String = ""
 
@@ -58,8 +54,7 @@ Public Class Form16
                     End If
                     ' For 会社法, files containing 会社計算 are listed as well.
                     If fn = "会社法" Then
-                        name2 = "会社計算"
-                        If name.Contains(name2) Then
+                        If name.Contains("会社計算") Then
                             ToolStripComboBox1.Items.Add(name)
                         End If
                     End If

@@ -37,11 +37,9 @@ End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
 
-        Dim Mojiretsu As String
         ' The text is re-read from the clipboard, so anything edited or converted in the box is
         ' replaced.
-        Mojiretsu = CStr(Chr(13) + Clipboard.GetText())
-        RichTextBox1.Text = Mojiretsu
+        RichTextBox1.Text = Chr(13) + Clipboard.GetText()
 
     End Sub
 

@@ -31,8 +31,8 @@ Public Class Form6
             FolderDest = DataFolderPath & DataFolderPath2 & ListItemName
             ' Both times are read before the existence checks but are compared only when both
             ' files exist, so the value returned for a missing file never decides anything.
-            sourceCreationTime = CDate(IO.File.GetCreationTime(foldersource & ".htm"))
-            DestCreationTime = CDate(IO.File.GetCreationTime(FolderDest & ".htm"))
+            sourceCreationTime = IO.File.GetCreationTime(foldersource & ".htm")
+            DestCreationTime = IO.File.GetCreationTime(FolderDest & ".htm")
             If IO.File.Exists(foldersource & ".htm") Then
                 If IO.File.Exists(FolderDest & ".htm") Then
                     If sourceCreationTime > DestCreationTime Then
@@ -50,8 +50,8 @@ Public Class Form6
             End If
             ' The .xml is resolved by its own creation times, independently of the .htm, so one
             ' document may end up with its two files taken from different sides.
-            sourceCreationTime = CDate(IO.File.GetCreationTime(foldersource & ".xml"))
-            DestCreationTime = CDate(IO.File.GetCreationTime(FolderDest & ".xml"))
+            sourceCreationTime = IO.File.GetCreationTime(foldersource & ".xml")
+            DestCreationTime = IO.File.GetCreationTime(FolderDest & ".xml")
             If IO.File.Exists(foldersource & ".xml") Then
                 If IO.File.Exists(FolderDest & ".xml") Then
                     If sourceCreationTime > DestCreationTime Then
@@ -192,15 +192,13 @@ Public Class Form6
             FileName = DataFolderPath & DataFolderPath1 & ListItemName
             ' Entries without an .htm file are skipped without asking.
             If IO.File.Exists(FileName & ".htm") Then
-                ' Style 3+64 is Yes/No/Cancel with the information icon. The result is 6 for Yes,
-                ' 7 for No and 2 for Cancel.
-                CheckResult2 = MsgBox(System.IO.Path.GetFileNameWithoutExtension(FileName) & "を削除しますか？", 3 + 64, "確認")
-                If CheckResult2 = 6 Then
+                CheckResult2 = MsgBox(System.IO.Path.GetFileNameWithoutExtension(FileName) & "を削除しますか？", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, "確認")
+                If CheckResult2 = MsgBoxResult.Yes Then
                     My.Computer.FileSystem.DeleteFile(FileName & ".htm")
                     ' The .xml is deleted only after its .htm was confirmed and deleted.
                     If IO.File.Exists(FileName & ".xml") Then My.Computer.FileSystem.DeleteFile(FileName & ".xml")
-                ElseIf CheckResult2 = 7 Then
-                ElseIf CheckResult2 = 2 Then
+                ElseIf CheckResult2 = MsgBoxResult.No Then
+                ElseIf CheckResult2 = MsgBoxResult.Cancel Then
                     ' Cancel stops at once. Files already deleted stay deleted, and the list is
                     ' not refreshed.
                     Exit Sub

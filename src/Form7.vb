@@ -229,10 +229,10 @@ Public Class Form7
         ' Tag is the St index set in NodeAdd (0 for the root), so the anchor rebuilt here has the
         ' same field widths as the line it came from.
         Dim J As Integer = TreeView1.SelectedNode.Tag
-        Dim N As String
-        N = St(J).Kubun & St(J).Jou & St(J).Kou & St(J).Gou & St(J).ETC
-        N = DataFolderPath + "\houritsu\HTMTemp3.htm#" & N
-        WebBrowser1.Navigate(N)
+        Dim url As String
+        url = St(J).Kubun & St(J).Jou & St(J).Kou & St(J).Gou & St(J).ETC
+        url = DataFolderPath + "\houritsu\HTMTemp3.htm#" & url
+        WebBrowser1.Navigate(url)
     End Sub
 
     Private Sub Form7_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -253,7 +253,6 @@ Public Class Form7
 
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
-        Dim n As Integer
         ' The tree is built from HTMTemp3.htm, so on any other page the button only stays
         ' unchecked.
         If Not Regex.IsMatch(WebBrowser1.Url.ToString, ".+HTMTemp3.htm", RegexOptions.IgnoreCase) Then
@@ -267,8 +266,7 @@ Public Class Form7
 
         ' A splitter distance of 0, which the container raises to its Panel1MinSize, marks a closed
         ' tree pane; the designer starts at 338, so the first click closes it.
-        n = SplitContainer1.SplitterDistance
-        If n <= SplitContainer1.Panel1MinSize Then
+        If SplitContainer1.SplitterDistance <= SplitContainer1.Panel1MinSize Then
             ' M2 is set to 1 on Load and cleared after the first build, so temp.txt and the tree
             ' are made once unless M2 is set back to 1.
             If M2 = 1 Then
@@ -291,7 +289,7 @@ Public Class Form7
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal ev As System.EventArgs) Handles ToolStripButton4.Click
-        Dim N As String
+        Dim url As String
         Dim A As String = ToolStripTextBox1.Text
         Dim B As String = ToolStripTextBox2.Text
         Dim C As String = ToolStripTextBox3.Text
@@ -300,7 +298,6 @@ Public Class Form7
         Dim F As String = ToolStripTextBox6.Text
 
         Dim A1, A2, A3, A4, A5, A6 As Byte
-        N = ""
         ' The brackets form a character class, so a single 法 or 則 anywhere in the title is enough.
         If Not Regex.IsMatch(WebBrowser1.DocumentTitle, "[法|則]") Then Exit Sub
         A1 = Len(A)
@@ -321,8 +318,8 @@ Public Class Form7
         E = StrDup(9 - A5, "0") & E
         F = StrDup(3 - A6, "0") & F
 
-        N = DataFolderPath & "\houritsu\HTMTemp.htm#" & A & B & C & D & E & F & "000000"
-        WebBrowser1.Navigate(N)
+        url = DataFolderPath & "\houritsu\HTMTemp.htm#" & A & B & C & D & E & F & "000000"
+        WebBrowser1.Navigate(url)
 
     End Sub
 

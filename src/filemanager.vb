@@ -254,15 +254,15 @@ Public Class filemanager
     Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox1.TextChanged
 
         ' 1 when CheckBox1 is checked, 0 otherwise, so typing follows the show-hidden toggle.
-        Dim intValue As Byte
+        Dim HyoujiAll As Byte
 
         If CheckBox1.Checked = True Then
-            intValue = 1
+            HyoujiAll = 1
         ElseIf CheckBox1.Checked = False Then
-            intValue = 0
+            HyoujiAll = 0
         End If
 
-        ListUp_Select(TextBox1.Text, intValue)
+        ListUp_Select(TextBox1.Text, HyoujiAll)
 
     End Sub
 

@@ -14,7 +14,7 @@ Public Class frmconv2
     Dim LawNo As Integer = 0
     Public MakeHtml As Byte
     Dim TitleChekcer As Byte = 0
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmconv2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ListBox1.Items.Clear()
         ListHtm()
         RadioButton1.Checked = False
@@ -190,7 +190,7 @@ Public Class frmconv2
         Me.Close()
     End Sub
 
-    Private Sub Form2_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmconv2_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         TextBox1.Focus()
     End Sub
 
@@ -253,8 +253,7 @@ Public Class frmconv2
     Public Sub SetFile()
         Dim LawNews As String
         Dim FileN As String = ""
-        Dim TotalKen As Integer = ListBox1.SelectedItems.Count
-        ProgressBar1.Maximum = TotalKen
+        ProgressBar1.Maximum = ListBox1.SelectedItems.Count
         ProgressBar1.Value = 0
         LawNo = 0
         For Each LawNews In ListBox1.SelectedItems
@@ -417,7 +416,6 @@ Public Class frmconv2
         Dim ZenG As String = ""
         Dim StrMG As String = "" '前後次へのためのアドレス
         Dim StrMG4 As String = "1000000000000000000000000000000000000000000000000100000000000000000000000000000" '前後次へのためのアドレス
-        Dim StrMG3 As String = "" '前後次へのためのアドレス
         Dim StrTContent As Byte = 0
         StrMokuji.AppendLine("<!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.0 Transitional//EN""><html><head><meta name=""viewport"" content=""width=device-width,user-scalable=yes, initial-scale=1.0, maximum-scale=3.0"" /><LINK rel=""stylesheet"" href=""../css/style1.css"" type=""text/css"" /><META http-equiv=""Content-Type"" content=""text/html""; charset=""shift_jis""><META http-equiv=""Content-Language"" content=""ja""></head><body><p>" & LN & "</p>目 次<br />" & "→<a href=""midashi.html"" >●条文番号一覧</a><br />")
         StrMidashi.AppendLine("<!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.0 Transitional//EN""><html><head><meta name=""viewport"" content=""width=device-width,user-scalable=yes, initial-scale=1.0, maximum-scale=3.0"" /><LINK rel=""stylesheet"" href=""../css/style1.css"" type=""text/css"" /><META http-equiv=""Content-Type"" content=""text/html""; charset=""" & SaveFormat & """><META http-equiv=""Content-Language"" content=""ja""></head><body><p>" & LN & "</p>条文番号一覧<br />→<a href=""mokuji.html"" >●目 次</a><br />")
@@ -549,8 +547,7 @@ Public Class frmconv2
                         sb.AppendLine(StrTitle) '最初の行を書き込む
                         ' Rebuilt at every article, so when the page is written ▼ points to the
                         ' last article placed on it.
-                        StrMG3 = SearchN
-                        ZenG = "<a href=""#" & StrMG3 & """>▼</a>"
+                        ZenG = "<a href=""#" & SearchN & """>▼</a>"
                         If StrTitle3Val3 = 0 Then
                             If StrTitle3Val2 = 0 Then
                                 StrTitle3 = "第" & StrTitle3Val1 & "条"
